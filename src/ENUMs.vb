@@ -16,6 +16,8 @@ Friend Enum EnumStatus
     Angekommen = 2
     DefaultGelb = 3
     NichtBezahlt = 4
+    Reserviert = 5
+    Appeared = 6
 End Enum
 
 Public Enum EnumReport

@@ -1,6 +1,6 @@
 Imports GarlaRen.DBLayer
 Imports TORTERIO.LogHandler
-Imports TelbelorLib.GanttPlanner
+Imports CarolLib.GanttPlanner
 Imports System.Data
 Imports TORTERIO.BLL.FMCommon
 Imports TORTERIO.XMLStructure

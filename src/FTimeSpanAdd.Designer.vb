@@ -70,7 +70,7 @@ Partial Class FTimeSpanAdd
         Me.tbSonstiges = New System.Windows.Forms.TextBox()
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
         Me.GroupBox6 = New System.Windows.Forms.GroupBox()
-        Me.dgLeistungen = New ISH.ISH_DataGridView()
+        Me.dgLeistungen = New TORTERIO.TORTERIO_DataGridView()
         Me.TabControl1 = New System.Windows.Forms.TabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
         Me.TabPage2 = New System.Windows.Forms.TabPage()
@@ -707,7 +707,7 @@ Partial Class FTimeSpanAdd
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
-    Friend WithEvents dgLeistungen As ISH.ISH_DataGridView
+    Friend WithEvents dgLeistungen As TORTERIO.TORTERIO_DataGridView
     Friend WithEvents cbAnMin As System.Windows.Forms.ComboBox
     Friend WithEvents cbAnH As System.Windows.Forms.ComboBox
     Friend WithEvents Label8 As System.Windows.Forms.Label

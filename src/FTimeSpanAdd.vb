@@ -1,12 +1,12 @@
 Imports CarolLib.GanttPlanner
-Imports ISH
-Imports ISH.XMLStructure
-Imports ISH.BLL
-Imports ISH.PM.Runtime.ClientInterface
-Imports ISH.BLL.PM.Parameters
+Imports TORTERIO
+Imports TORTERIO.XMLStructure
+Imports TORTERIO.BLL
+Imports TORTERIO.PM.Runtime.ClientInterface
+Imports TORTERIO.BLL.PM.Parameters
 
 Public Class FTimeSpanAdd
-    Private m_ds As ISHDataSource
+    Private m_ds As TORTERIODataSource
     Private m_RefID As Integer
     Private m_Enum As EnumAddEdit
     Private m_Appointment As CarolLib.Appointment
@@ -16,7 +16,7 @@ Public Class FTimeSpanAdd
     Public Const DocWordIdRoom As Integer = 1
     Public Const DocWordIdVariante As Integer = 2
 
-    Public Sub New(ByVal ds As ISHDataSource, ByVal StartDate As Date, ByVal EndDate As Date, ByVal RefID As Integer, _
+    Public Sub New(ByVal ds As TORTERIODataSource, ByVal StartDate As Date, ByVal EndDate As Date, ByVal RefID As Integer, _
                     ByVal tenum As EnumAddEdit, ByVal OgrpId As Integer, Optional ByVal tAppointment As CarolLib.Appointment = Nothing)
 
         ' Dieser Aufruf ist für den Designer erforderlich.
@@ -417,7 +417,7 @@ Public Class FTimeSpanAdd
                 newautoid = m_Appointment.AutoID
             End If
             ' Die PM-Events anlegen
-            Dim gerae As New ISH.BLL.PM.Parameters.Appointment(newautoid)
+            Dim gerae As New TORTERIO.BLL.PM.Parameters.Appointment(newautoid)
             PMClient.CreateEventAbortExsisting(m_ds, "RessourcenPlaner", "Appointment", newautoid, gerae,
                                                DRARALIOSecurityProvider.CurrentUser.ID)
 

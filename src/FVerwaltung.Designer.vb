@@ -36,7 +36,7 @@ Partial Class FVerwaltung
     Me.tpSettings = New System.Windows.Forms.TabPage
     Me.UcEinstellungen1 = New ucEinstellungen
     Me.TabPage1 = New System.Windows.Forms.TabPage
-    Me.dgAufstellung = New ISH.ISH_DataGridView
+    Me.dgAufstellung = New TORTERIO.TORTERIO_DataGridView
     Me.cmdClose = New System.Windows.Forms.Button
     Me.cmdSave = New System.Windows.Forms.Button
     Me.colName = New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -292,7 +292,7 @@ Partial Class FVerwaltung
   Friend WithEvents UcOgrpAddEdit1 As GarlaRen.ucOgrpAddEdit
   Friend WithEvents UcEinstellungen1 As GarlaRen.ucEinstellungen
   Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
-  Friend WithEvents dgAufstellung As ISH.ISH_DataGridView
+  Friend WithEvents dgAufstellung As TORTERIO.TORTERIO_DataGridView
   Friend WithEvents colName As System.Windows.Forms.DataGridViewTextBoxColumn
   Friend WithEvents colImage As System.Windows.Forms.DataGridViewImageColumn
   Friend WithEvents colFill As System.Windows.Forms.DataGridViewTextBoxColumn

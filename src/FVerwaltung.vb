@@ -1,10 +1,10 @@
-Imports TeldeVia.GanttPlanner
-Imports ISH.XMLStructure
+Imports CarolLib.GanttPlanner
+Imports TORTERIO.XMLStructure
 
 Public Class FVerwaltung
-  Private m_ds As ISHDataSource
+  Private m_ds As TORTERIODataSource
 
-  Public Sub New(ByVal ds As ISHDataSource, ByVal OgrpID As Integer, ByVal Anzeigemonate As Integer, ByVal ZoomfaktorZimmer As Integer, ByVal ZoomfaktorTage As Integer, ByVal LeftWidth As Integer, ByVal zoomLevel As ZoomLevels, ByVal OpenAdd As Boolean)
+  Public Sub New(ByVal ds As TORTERIODataSource, ByVal OgrpID As Integer, ByVal Anzeigemonate As Integer, ByVal ZoomfaktorZimmer As Integer, ByVal ZoomfaktorTage As Integer, ByVal LeftWidth As Integer, ByVal zoomLevel As ZoomLevels, ByVal OpenAdd As Boolean)
     ' Dieser Aufruf ist für den Designer erforderlich.
     InitializeComponent()
 

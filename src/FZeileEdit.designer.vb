@@ -36,7 +36,7 @@ Partial Class FZeileEdit
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.cmbZimmertyp = New System.Windows.Forms.ComboBox()
-        Me.dgLeistungen = New ISH.ISH_DataGridView()
+        Me.dgLeistungen = New TORTERIO.TORTERIO_DataGridView()
         Me.cmdAdd = New System.Windows.Forms.Button()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.cmbOgrp = New System.Windows.Forms.ComboBox()
@@ -47,7 +47,7 @@ Partial Class FZeileEdit
         Me.Label5 = New System.Windows.Forms.Label()
         Me.txtAnsprech = New System.Windows.Forms.TextBox()
         Me.cmdPers = New System.Windows.Forms.Button()
-        Me.dgAufstellung = New ISH.ISH_DataGridView()
+        Me.dgAufstellung = New TORTERIO.TORTERIO_DataGridView()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.colAssigned = New System.Windows.Forms.DataGridViewCheckBoxColumn()
         Me.colName = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -203,7 +203,7 @@ Partial Class FZeileEdit
         '
         Me.Panel2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Panel2.BackColor = Global.ISH.ISH_Theming.Theming.CurrentTheme.AccentColor
+        Me.Panel2.BackColor = Global.TORTERIO.TORTERIO_Theming.Theming.CurrentTheme.AccentColor
         Me.Panel2.Location = New System.Drawing.Point(15, 315)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(403, 3)
@@ -374,7 +374,7 @@ Partial Class FZeileEdit
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents cmbZimmertyp As System.Windows.Forms.ComboBox
-    Friend WithEvents dgLeistungen As ISH.ISH_DataGridView
+    Friend WithEvents dgLeistungen As TORTERIO.TORTERIO_DataGridView
     Friend WithEvents cmdAdd As System.Windows.Forms.Button
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents cmbOgrp As System.Windows.Forms.ComboBox
@@ -385,7 +385,7 @@ Partial Class FZeileEdit
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents txtAnsprech As System.Windows.Forms.TextBox
     Friend WithEvents cmdPers As System.Windows.Forms.Button
-    Friend WithEvents dgAufstellung As ISH.ISH_DataGridView
+    Friend WithEvents dgAufstellung As TORTERIO.TORTERIO_DataGridView
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents colAssigned As DataGridViewCheckBoxColumn
     Friend WithEvents colName As DataGridViewTextBoxColumn

@@ -1,10 +1,10 @@
-Imports ISH.XMLStructure
-Imports ISH
-Imports ISH.BLL
-Imports ISH.BLL.Persons
+Imports TORTERIO.XMLStructure
+Imports TORTERIO
+Imports TORTERIO.BLL
+Imports TORTERIO.BLL.Persons
 
 Public Class FZeileEdit
-    Private m_ds As ISHDataSource
+    Private m_ds As TORTERIODataSource
 
     Private m_dt As DataTable
 
@@ -12,7 +12,7 @@ Public Class FZeileEdit
 
     Private m_PersPNR As String
 
-    Public Sub New(ds As ISHDataSource, OgrpID As Integer)
+    Public Sub New(ds As TORTERIODataSource, OgrpID As Integer)
 
         ' This call is required by the designer.
         InitializeComponent()
@@ -64,13 +64,13 @@ Public Class FZeileEdit
         Try
             Dim Sql As String = "select * from t_tp_items_leistung where itemrefid=@itemrefid"
 
-            m_dt = m_ds.RunQuery(Sql, New Common.DbParameter() {m_ds.GetNewParameter("@itemrefid", cmbZeile.SelectedValue)})
+            m_dt = m_ds.RunQuery(Sql, New System.Data.Common.DbParameter() {m_ds.GetNewParameter("@itemrefid", cmbZeile.SelectedValue)})
             dgLeistungen.DataSource = m_dt
 
             ' load Aufstellungsvarianten selection
             Sql = "select vari.*, CONVERT(bit,ISNULL(asg.VARIANTE_ID,0)) as IsAssigned from [T_TP_AUFSTELLUNGSVARIANTEN] as vari" & ControlChars.NewLine
             Sql &= "left join (select * from [T_TP_ITEMS_VARIANTEN] WHERE ITEM_ID = @itemid) as asg on vari.AutoID = asg.VARIANTE_ID" & ControlChars.NewLine
-            Dim dtVar As DataTable = m_ds.RunQuery(Sql, New Common.DbParameter() {m_ds.GetNewParameter("@itemid", cmbZeile.SelectedValue)})
+            Dim dtVar As DataTable = m_ds.RunQuery(Sql, New System.Data.Common.DbParameter() {m_ds.GetNewParameter("@itemid", cmbZeile.SelectedValue)})
             ' The Image column is added only if the query does not already return one.
             If Not dtVar.Columns.Contains("Image") Then
                 dtVar.Columns.Add("Image", GetType(Bitmap))
@@ -99,7 +99,7 @@ Public Class FZeileEdit
             If drZeile IsNot Nothing Then
                 m_PersPNR = drZeile("PNR").ToString
                 'Setzen der Vorgabe in TextBox
-                txtAnsprech.Text = ISH.BLL.FMPerson.PNRs2Names(m_ds, m_PersPNR, ";")
+                txtAnsprech.Text = TORTERIO.BLL.FMPerson.PNRs2Names(m_ds, m_PersPNR, ";")
             End If
 
         Catch ex As Exception
@@ -159,7 +159,7 @@ Public Class FZeileEdit
             If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso dgLeistungen.Columns(e.ColumnIndex).Name = "colDelete" Then
                 If MsgBox("Wollen Sie die Leistung wirklich löschen? ", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     Dim Sql As String = "delete from t_tp_items_leistung where autoid = @autoid"
-                    m_ds.ExcecuteNonQuery(Sql, New Common.DbParameter() {m_ds.GetNewParameter("@autoid", dgLeistungen.Rows(e.RowIndex).Cells("colLeistungsID").Value)})
+                    m_ds.ExcecuteNonQuery(Sql, New System.Data.Common.DbParameter() {m_ds.GetNewParameter("@autoid", dgLeistungen.Rows(e.RowIndex).Cells("colLeistungsID").Value)})
                     ' Reloading replaces m_dt, so unsaved edits in the services grid are lost.
                     LoadDaten()
                 End If
@@ -176,7 +176,7 @@ Public Class FZeileEdit
         Try
             Dim Sql As String = "update t_tp_items set itemtyp=@itemtyp,preis=@preis,PNR=@pnr where autoid=@autoid"
             ' The price is sent as text with commas turned into dots, so "12,50" becomes "12.50".
-            m_ds.ExcecuteNonQuery(Sql, New Common.DbParameter() {m_ds.GetNewParameter("@itemtyp", cmbZimmertyp.SelectedValue), m_ds.GetNewParameter("@preis", tbPreis.Text.ToString.Replace(",", ".")), m_ds.GetNewParameter("@pnr", m_PersPNR), m_ds.GetNewParameter("@autoid", cmbZeile.SelectedValue)})
+            m_ds.ExcecuteNonQuery(Sql, New System.Data.Common.DbParameter() {m_ds.GetNewParameter("@itemtyp", cmbZimmertyp.SelectedValue), m_ds.GetNewParameter("@preis", tbPreis.Text.ToString.Replace(",", ".")), m_ds.GetNewParameter("@pnr", m_PersPNR), m_ds.GetNewParameter("@autoid", cmbZeile.SelectedValue)})
 
             ' Only edited rows are written here. Adds and deletes are written at once by their own
             ' handlers, and the grid cannot add rows itself.
@@ -186,7 +186,7 @@ Public Class FZeileEdit
 
                     Sql &= " where autoid= @autoid"
 
-                    m_ds.ExcecuteNonQuery(Sql, New Common.DbParameter() {m_ds.GetNewParameter("@namederleistung", row("namederleistung").ToString), m_ds.GetNewParameter("@bemerkung", row("bemerkung").ToString), m_ds.GetNewParameter("@autoid", row("autoid"))})
+                    m_ds.ExcecuteNonQuery(Sql, New System.Data.Common.DbParameter() {m_ds.GetNewParameter("@namederleistung", row("namederleistung").ToString), m_ds.GetNewParameter("@bemerkung", row("bemerkung").ToString), m_ds.GetNewParameter("@autoid", row("autoid"))})
                 End If
             Next
 
@@ -226,7 +226,7 @@ Public Class FZeileEdit
 
                 Sql += "(@namederleistung,@itemrefid)"
 
-                m_ds.ExcecuteNonQuery(Sql, New Common.DbParameter() {m_ds.GetNewParameter("@namederleistung", cmbLeistung.Text), m_ds.GetNewParameter("@itemrefid", cmbZeile.SelectedValue)})
+                m_ds.ExcecuteNonQuery(Sql, New System.Data.Common.DbParameter() {m_ds.GetNewParameter("@namederleistung", cmbLeistung.Text), m_ds.GetNewParameter("@itemrefid", cmbZeile.SelectedValue)})
 
                 LoadComboLeistung()
                 ' This reload discards unsaved edits in the services grid.
@@ -270,7 +270,7 @@ Public Class FZeileEdit
         If SelectPers.ShowSelector(Nothing) = System.Windows.Forms.DialogResult.OK Then
             ' m_PersPNR is only written back to the database by Speichern.
             m_PersPNR = SelectPers.PNRs
-            txtAnsprech.Text = ISH.BLL.FMPerson.PNRs2Names(m_ds, m_PersPNR, ";")
+            txtAnsprech.Text = TORTERIO.BLL.FMPerson.PNRs2Names(m_ds, m_PersPNR, ";")
             cmdSave.Enabled = True
         End If
     End Sub

@@ -1,6 +1,6 @@
 Public Class ucEinstellungen
 
-    Dim m_ds As ISH.XMLStructure.ISHDataSource
+    Dim m_ds As TORTERIO.XMLStructure.TORTERIODataSource
 
     Public Event ev_MonatsanzeigeChanged As EventHandler
     Public Event ev_AnzeigeProSeite As EventHandler
@@ -48,7 +48,7 @@ Public Class ucEinstellungen
         End Set
     End Property
 
-    Private m_ZoomLevel As TelbelorLib.GanttPlanner.ZoomLevels
+    Private m_ZoomLevel As CarolLib.GanttPlanner.ZoomLevels
 
     ''' <summary>
     ''' This constructor leaves m_ds empty until Initialize is called.
@@ -60,14 +60,14 @@ Public Class ucEinstellungen
 
     End Sub
 
-    Public Sub New(ByVal ds As ISH.XMLStructure.ISHDataSource, ByVal Anzeigemonate As Integer, ByVal ZoomfaktorZimmer As Integer, ByVal ZoomfaktorTage As Integer, ByVal LeftWidth As Integer, ByVal zoomLevel As TelbelorLib.GanttPlanner.ZoomLevels)
+    Public Sub New(ByVal ds As TORTERIO.XMLStructure.TORTERIODataSource, ByVal Anzeigemonate As Integer, ByVal ZoomfaktorZimmer As Integer, ByVal ZoomfaktorTage As Integer, ByVal LeftWidth As Integer, ByVal zoomLevel As CarolLib.GanttPlanner.ZoomLevels)
         ' Dieser Aufruf ist für den Designer erforderlich.
         InitializeComponent()
 
         Initialize(ds, Anzeigemonate, ZoomfaktorZimmer, ZoomfaktorTage, LeftWidth, zoomLevel)
     End Sub
 
-    Sub Initialize(ByVal ds As ISH.XMLStructure.ISHDataSource, ByVal Anzeigemonate As Integer, ByVal ZoomfaktorZimmer As Integer, ByVal ZoomfaktorTage As Integer, ByVal LeftWidth As Integer, ByVal zoomLevel As TelbelorLib.GanttPlanner.ZoomLevels)
+    Sub Initialize(ByVal ds As TORTERIO.XMLStructure.TORTERIODataSource, ByVal Anzeigemonate As Integer, ByVal ZoomfaktorZimmer As Integer, ByVal ZoomfaktorTage As Integer, ByVal LeftWidth As Integer, ByVal zoomLevel As CarolLib.GanttPlanner.ZoomLevels)
         Try
 
             ' Each value must lie within the control's Minimum and Maximum, or the setter throws
@@ -97,7 +97,7 @@ Public Class ucEinstellungen
                 cbAbMin.Text = abzeit.Minute
             End If
         Catch ex As Exception
-            ISH.LogHandler.ShowError(GetType(ucEinstellungen), " " & ex.Message, ex)
+            TORTERIO.LogHandler.ShowError(GetType(ucEinstellungen), " " & ex.Message, ex)
         End Try
     End Sub
 
@@ -107,19 +107,19 @@ Public Class ucEinstellungen
             Try
 
                 cbAnH.DisplayMember = "Stunde"
-                cbAnH.DataSource = ISH.BLL.FMCommon.GetStunden(1, 24)
+                cbAnH.DataSource = TORTERIO.BLL.FMCommon.GetStunden(1, 24)
 
                 cbAnMin.DisplayMember = "Minuten"
-                cbAnMin.DataSource = ISH.BLL.FMCommon.GetMinuten(0, 45, 15)
+                cbAnMin.DataSource = TORTERIO.BLL.FMCommon.GetMinuten(0, 45, 15)
 
                 cbAbH.DisplayMember = "Stunde"
-                cbAbH.DataSource = ISH.BLL.FMCommon.GetStunden(1, 24)
+                cbAbH.DataSource = TORTERIO.BLL.FMCommon.GetStunden(1, 24)
 
                 cbAbMin.DisplayMember = "Minuten"
-                cbAbMin.DataSource = ISH.BLL.FMCommon.GetMinuten(0, 45, 15)
+                cbAbMin.DataSource = TORTERIO.BLL.FMCommon.GetMinuten(0, 45, 15)
 
             Catch ex As Exception
-                ISH.LogHandler.ShowError(GetType(ucEinstellungen), "Fehler beim Befüllen der Combos " & ex.Message, ex)
+                TORTERIO.LogHandler.ShowError(GetType(ucEinstellungen), "Fehler beim Befüllen der Combos " & ex.Message, ex)
             End Try
         End If
     End Sub
@@ -158,7 +158,7 @@ Public Class ucEinstellungen
                 MsgBox("Speichern erfolgreich", MsgBoxStyle.Information)
             End If
         Catch ex As Exception
-            ISH.LogHandler.ShowError(GetType(ucEinstellungen), "Fehler beim Speichern der Einstellungen " & ex.Message, ex)
+            TORTERIO.LogHandler.ShowError(GetType(ucEinstellungen), "Fehler beim Speichern der Einstellungen " & ex.Message, ex)
         End Try
     End Sub
 

@@ -34,7 +34,7 @@ Partial Class ucZeileEdit
         Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.dgLeistungen = New ISH.ISH_DataGridView()
+        Me.dgLeistungen = New TORTERIO.TORTERIO_DataGridView()
         Me.cmdAdd = New System.Windows.Forms.Button()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.tbPreis = New System.Windows.Forms.TextBox()
@@ -42,7 +42,7 @@ Partial Class ucZeileEdit
         Me.Label5 = New System.Windows.Forms.Label()
         Me.txtAnsprech = New System.Windows.Forms.TextBox()
         Me.cmdPers = New System.Windows.Forms.Button()
-        Me.dgAufstellung = New ISH.ISH_DataGridView()
+        Me.dgAufstellung = New TORTERIO.TORTERIO_DataGridView()
         Me.colAssigned = New System.Windows.Forms.DataGridViewCheckBoxColumn()
         Me.colName = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colAnzahl = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -70,7 +70,7 @@ Partial Class ucZeileEdit
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.tabAufstellung = New System.Windows.Forms.TabPage()
-        Me.dgAusgabe = New ISH.ADGV.AdvancedDataGridView()
+        Me.dgAusgabe = New TORTERIO.ADGV.AdvancedDataGridView()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.cmbObergruppen = New System.Windows.Forms.ComboBox()
         CType(Me.dgLeistungen, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -498,7 +498,7 @@ Partial Class ucZeileEdit
         '
         Me.Panel1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Panel1.BackColor = Global.ISH.ISH_Theming.Theming.CurrentTheme.AccentColor
+        Me.Panel1.BackColor = Global.TORTERIO.TORTERIO_Theming.Theming.CurrentTheme.AccentColor
         Me.TableLayoutPanel1.SetColumnSpan(Me.Panel1, 2)
         Me.Panel1.Location = New System.Drawing.Point(3, 38)
         Me.Panel1.Name = "Panel1"
@@ -535,7 +535,7 @@ Partial Class ucZeileEdit
         DataGridViewCellStyle8.SelectionForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle8.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.dgAusgabe.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dgAusgabe.DefaultCellBehavior = CType(4, ISH.ADGV.ADGVColumnHeaderCellBehavior)
+        Me.dgAusgabe.DefaultCellBehavior = CType(4, TORTERIO.ADGV.ADGVColumnHeaderCellBehavior)
         DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle9.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -543,7 +543,7 @@ Partial Class ucZeileEdit
         DataGridViewCellStyle9.SelectionBackColor = System.Drawing.Color.Khaki
         DataGridViewCellStyle9.SelectionForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.dgAusgabe.DefaultDateTimeGrouping = CType(6, ISH.ADGV.ADGVFilterMenuDateTimeGrouping)
+        Me.dgAusgabe.DefaultDateTimeGrouping = CType(6, TORTERIO.ADGV.ADGVFilterMenuDateTimeGrouping)
         Me.dgAusgabe.EnableHeadersVisualStyles = False
         Me.dgAusgabe.Location = New System.Drawing.Point(10, 27)
         Me.dgAusgabe.Margin = New System.Windows.Forms.Padding(0)
@@ -612,7 +612,7 @@ Partial Class ucZeileEdit
 
     End Sub
 
-    Friend WithEvents dgLeistungen As ISH.ISH_DataGridView
+    Friend WithEvents dgLeistungen As TORTERIO.TORTERIO_DataGridView
     Friend WithEvents cmdAdd As System.Windows.Forms.Button
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents tbPreis As System.Windows.Forms.TextBox
@@ -620,7 +620,7 @@ Partial Class ucZeileEdit
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents txtAnsprech As System.Windows.Forms.TextBox
     Friend WithEvents cmdPers As System.Windows.Forms.Button
-    Friend WithEvents dgAufstellung As ISH.ISH_DataGridView
+    Friend WithEvents dgAufstellung As TORTERIO.TORTERIO_DataGridView
     Friend WithEvents cmdAddRoom As System.Windows.Forms.Button
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents cmdDeleteRoom As System.Windows.Forms.Button
@@ -634,7 +634,7 @@ Partial Class ucZeileEdit
     Friend WithEvents tabAusstattung As System.Windows.Forms.TabPage
     Friend WithEvents tabAufstellung As System.Windows.Forms.TabPage
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents dgAusgabe As ISH.ADGV.AdvancedDataGridView
+    Friend WithEvents dgAusgabe As TORTERIO.ADGV.AdvancedDataGridView
     Friend WithEvents tabAllgemein As System.Windows.Forms.TabPage
     Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents Label6 As System.Windows.Forms.Label

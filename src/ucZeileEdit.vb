@@ -1,9 +1,9 @@
-Imports ISH
-Imports ISH.BLL
-Imports ISH.PlugInLib
+Imports TORTERIO
+Imports TORTERIO.BLL
+Imports TORTERIO.PlugInLib
 
 Public Class ucZeileEdit
-    Private m_ds As XMLStructure.ISHDataSource
+    Private m_ds As XMLStructure.TORTERIODataSource
     Private m_dt As DataTable
     Private m_dt_Raum As DataTable
     Private m_OgrpID As Integer
@@ -21,7 +21,7 @@ Public Class ucZeileEdit
         InitializeComponent()
     End Sub
 
-    Public Sub New(ds As XMLStructure.ISHDataSource, OgrpID As Integer, OpenAdd As Boolean)
+    Public Sub New(ds As XMLStructure.TORTERIODataSource, OgrpID As Integer, OpenAdd As Boolean)
 
         ' Dieser Aufruf ist für den Designer erforderlich.
         InitializeComponent()
@@ -31,7 +31,7 @@ Public Class ucZeileEdit
         m_OpenAdd = OpenAdd
     End Sub
 
-    Public Sub Initialize(ds As XMLStructure.ISHDataSource, OgrpID As Integer, OpenAdd As Boolean)
+    Public Sub Initialize(ds As XMLStructure.TORTERIODataSource, OgrpID As Integer, OpenAdd As Boolean)
         m_ds = ds
         m_OgrpID = OgrpID
         m_OpenAdd = OpenAdd
@@ -309,7 +309,7 @@ Public Class ucZeileEdit
     End Sub
 
     Private Sub cmdPers_Click(sender As Object, e As EventArgs) Handles cmdPers.Click
-        Dim frm As New ISH.BLL.Persons.PersonSelector(m_PersPNR, 1, m_ds, "T_FMS_PERSON")
+        Dim frm As New TORTERIO.BLL.Persons.PersonSelector(m_PersPNR, 1, m_ds, "T_FMS_PERSON")
         frm.ShowVirtuellePersonen = False
 
         If frm.ShowSelector(Nothing) = Windows.Forms.DialogResult.OK Then
@@ -360,7 +360,7 @@ Public Class ucZeileEdit
 
     Private Sub cmdZuweisen_Click(sender As Object, e As EventArgs) Handles cmdZuweisen.Click
 
-        Dim ids() = ISH.BLL.Common.ObjectKeyProvider.GetRKVIds_FromCurrentSel_Arr("*")
+        Dim ids() = TORTERIO.BLL.Common.ObjectKeyProvider.GetRKVIds_FromCurrentSel_Arr("*")
 
         If ids IsNot Nothing Then
             Dim dt = DBLayer.GetRaumInfobyRKVID(m_ds, ids(0))
@@ -398,14 +398,14 @@ Public Class ucZeileEdit
             If dgAusgabe.SelectedRows.Count = 1 Then
                 Dim row As Object = DirectCast(dgAusgabe.SelectedRows(0).DataBoundItem, DataRowView)("itemid")
 
-                Dim frm As New ISH.BLL.Documents.FDocAdd(m_ds, PlugInManager.Instance.SecurityProvider.CurrentUser, DocCatId, DocCatId & "," & DocWordId & ";", "")
+                Dim frm As New TORTERIO.BLL.Documents.FDocAdd(m_ds, PlugInManager.Instance.SecurityProvider.CurrentUser, DocCatId, DocCatId & "," & DocWordId & ";", "")
                 If frm.ShowDialog() = DialogResult.OK Then
                     Dim doc = frm.Document
 
-                    doc.KeyType = ISH.BLL.Documents.DocumentHelper.DocumentKeyType.KeyText
+                    doc.KeyType = TORTERIO.BLL.Documents.DocumentHelper.DocumentKeyType.KeyText
                     doc.Key = row
-                    doc.DataType = ISH.BLL.Documents.DocumentHelper.DocumentDataType.RoomObject
-                    ISH.BLL.Documents.DocumentHelper.AddDocument(doc, m_ds, PlugInManager.Instance, PlugInManager.Instance.SecurityProvider.CurrentUser.ID)
+                    doc.DataType = TORTERIO.BLL.Documents.DocumentHelper.DocumentDataType.RoomObject
+                    TORTERIO.BLL.Documents.DocumentHelper.AddDocument(doc, m_ds, PlugInManager.Instance, PlugInManager.Instance.SecurityProvider.CurrentUser.ID)
                 End If
 
             End If
