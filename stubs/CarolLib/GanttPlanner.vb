@@ -81,7 +81,7 @@ Namespace CarolLib
 
         Private ReadOnly vScroll As New VScrollBar With {.Dock = DockStyle.Right}
         Private ReadOnly hScroll As New HScrollBar With {.Dock = DockStyle.Bottom}
-        Private ReadOnly tip As New ToolTip
+        Private ReadOnly tip As New ToolTip With {.ShowAlways = True}
         Private m_Groups As New List(Of AppointmentGroup)
         Private m_Drag As Appointment, m_Resize As Boolean, m_DragCol As Integer, m_DragRow As Integer
         Private m_SpanCol As Integer, m_Spanning As Boolean
@@ -236,7 +236,7 @@ Namespace CarolLib
 
         Private Function HitBar(p As Point) As Appointment
             Dim row = RowAt(p.Y)
-            If row < 0 Then Return Nothing
+            If row < 0 OrElse p.X < LeftWidth Then Return Nothing
             Return m_Groups(row).LastOrDefault(Function(a) BarRect(a, row).Contains(p))
         End Function
 
@@ -285,7 +285,8 @@ Namespace CarolLib
                         g.FillRectangle(b, r)
                     End Using
                     g.DrawRectangle(If(a Is SelectedAppointment, New Pen(Color.Black, 2), Pens.DimGray), r)
-                    g.DrawString(a.Title, Font, Brushes.Black, r, NoWrap)
+                    Dim textLeft = Math.Max(r.Left, LeftWidth)
+                    If r.Right > textLeft Then g.DrawString(a.Title, Font, Brushes.Black, New Rectangle(textLeft, r.Top, r.Right - textLeft, r.Height), NoWrap)
                 Next
             Next
             g.FillRectangle(SystemBrushes.Control, 0, 0, LeftWidth, rowsBottom)
