@@ -798,7 +798,7 @@ Public Class RessourcenPlanerMain
 
 
         If dt.Rows.Count > 0 Then
-            Dim RKVID As String = dt.Rows(0).Item("rkv_id")
+            Dim RKVID As String = dt.Rows(0).Item("rkv_id") & ""
             If RKVID <> String.Empty Then
                 TORTERIO.BLL.FMCommon.ZoomToElement(RKVID, TORTERIO.PlugInLib.PlugInManager.Instance, "Ressourcen")
 
