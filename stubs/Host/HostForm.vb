@@ -27,9 +27,8 @@ Public Class HostForm
         Controls.Add(planPanel)
         Dim ds = TORTERIO.XMLStructure.XMLProject.ActiveProject.GetDataSource(ConfigurationManager.AppSettings("Host.DataSource"))
         Plan.DisplayMember = "tuersnr"
-        Plan.ValueMember = "rkv_id"
-        Plan.DataSource = ds.RunQuery("select rkv_id, tuersnr from qrr_raum order by tuersnr")
-        Plan.ClearSelected()
+        ' Items, not DataSource: Mono's bound ListBox keeps reselecting the current row when cleared.
+        Plan.Items.AddRange(ds.RunQuery("select rkv_id, tuersnr from qrr_raum order by tuersnr").DefaultView.Cast(Of Object)().ToArray())
         AddHandler Plan.SelectedIndexChanged, AddressOf Plan_SelectedIndexChanged
         AddHandler PlugInManager.Instance.ZoomToElementRequested, AddressOf ZoomToElement
     End Sub
@@ -41,7 +40,8 @@ Public Class HostForm
 
     ''' <summary>Shows the element in the plan: it becomes the only selected room.</summary>
     Private Sub ZoomToElement(rkvId As String)
-        Plan.ClearSelected()
-        Plan.SelectedValue = rkvId
+        For i = 0 To Plan.Items.Count - 1
+            Plan.SetSelected(i, Plan.Items(i)("rkv_id").ToString() = rkvId)
+        Next
     End Sub
 End Class
