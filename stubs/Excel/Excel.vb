@@ -116,12 +116,16 @@ Namespace Excel
             Dim file = Path.Combine(folder, m_File)
             Dim lines As New List(Of String)
             For r = 1 To If(Values.Count = 0, 0, Values.Keys.Max(Function(k) k.Row))
-                Dim cols = Enumerable.Range(1, Values.Keys.Max(Function(k) k.Col)).Select(Function(c) Csv(If(Values.ContainsKey((r, c)), Values((r, c)), Nothing)))
-                lines.Add(String.Join(";", cols))
+                Dim row = r
+                lines.Add(String.Join(";", Enumerable.Range(1, Values.Keys.Max(Function(k) k.Col)).Select(Function(c) Csv(Value(row, c)))))
             Next
             System.IO.File.WriteAllLines(file, lines, Text.Encoding.UTF8)
             Console.WriteLine(file)
         End Sub
+
+        Friend Function Value(r As Integer, c As Integer) As Object
+            Return If(Values.ContainsKey((r, c)), Values((r, c)), Nothing)
+        End Function
 
         Private Shared Function Csv(value As Object) As String
             Dim s = Convert.ToString(value)
@@ -153,11 +157,11 @@ Namespace Excel
         ''' <summary>One cell's value, or a 2D array from (1, 1) of all values; set from either.</summary>
         Public Property Value2 As Object
             Get
-                If Top = Bottom AndAlso Left = Right Then Return Value(Top, Left)
+                If Top = Bottom AndAlso Left = Right Then Return Sheet.Value(Top, Left)
                 Dim a = Array.CreateInstance(GetType(Object), {Bottom - Top + 1, Right - Left + 1}, {1, 1})
                 For r = Top To Bottom
                     For c = Left To Right
-                        a.SetValue(Value(r, c), r - Top + 1, c - Left + 1)
+                        a.SetValue(Sheet.Value(r, c), r - Top + 1, c - Left + 1)
                     Next
                 Next
                 Return a
@@ -173,10 +177,6 @@ Namespace Excel
                 Sheet.Save()
             End Set
         End Property
-
-        Private Function Value(r As Integer, c As Integer) As Object
-            Return If(Sheet.Values.ContainsKey((r, c)), Sheet.Values((r, c)), Nothing)
-        End Function
 
         ''' <summary>A format of the top left cell; setting it sets it on every cell of the range.</summary>
         Friend Property Format(name As String) As Object
