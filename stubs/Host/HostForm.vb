@@ -29,6 +29,7 @@ Public Class HostForm
         Plan.DisplayMember = "tuersnr"
         ' Items, not DataSource: Mono's bound ListBox keeps reselecting the current row when cleared.
         Plan.Items.AddRange(ds.RunQuery("select rkv_id, tuersnr from qrr_raum order by tuersnr").DefaultView.Cast(Of Object)().ToArray())
+        ObjectKeyProvider.CurrentSelection = New List(Of String)
         AddHandler Plan.SelectedIndexChanged, AddressOf Plan_SelectedIndexChanged
         AddHandler PlugInManager.Instance.ZoomToElementRequested, AddressOf ZoomToElement
     End Sub
