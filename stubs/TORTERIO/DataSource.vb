@@ -45,8 +45,9 @@ Namespace TORTERIO.XMLStructure
             End Using
         End Function
 
-        ''' <summary>Strings go untyped, so PostgreSQL converts them to the column's type.</summary>
+        ''' <summary>Strings go untyped, so PostgreSQL converts them to the column's type; an enum goes as its number.</summary>
         Public Function GetNewParameter(name As String, value As Object) As DbParameter
+            If TypeOf value Is [Enum] Then value = Convert.ChangeType(value, [Enum].GetUnderlyingType(value.GetType()))
             Dim p As New NpgsqlParameter(name, If(value, DBNull.Value))
             If TypeOf value Is String OrElse value Is Nothing OrElse IsDBNull(value) Then p.NpgsqlDbType = NpgsqlTypes.NpgsqlDbType.Unknown
             Return p
