@@ -232,10 +232,11 @@ Public Class ucZeileEdit
 
     Private Sub dgStammdaten_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgLeistungen.CellContentClick, dgAufstellung.CellContentClick
         Try
-            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso dgLeistungen.Columns(e.ColumnIndex).Name = "colDelete" Then
+            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso sender.Columns(e.ColumnIndex).Name = "colDelete" Then
                 If MsgBox("Wollen Sie die Leistung wirklich löschen? ", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     Dim sqltxt As String = "delete from t_tp_items_leistung where autoid = " & dgLeistungen.Rows(e.RowIndex).Cells("colLeistungsID").Value
                     m_ds.ExcecuteNonQuery(sqltxt)
+                    LoadDatenDetails(cmbRaumtypen.Tag)
                 End If
             End If
         Catch ex As Exception
@@ -342,7 +343,7 @@ Public Class ucZeileEdit
     End Sub
 
     Private Sub AddRoom()
-        Dim frm As New FZeileAdd(m_ds, 1)
+        Dim frm As New FZeileAdd(m_ds, m_OgrpID)
         frm.StartPosition = FormStartPosition.CenterParent
         frm.Text = "Raum hinzufügen"
         If frm.ShowDialog() = DialogResult.OK Then
