@@ -29,13 +29,13 @@ Public Class FZeileEdit
 
     End Sub
     ''' <summary>
-    ''' Order matters: setting the group fills the room list, which loads that room's data. Room
-    ''' types load afterwards, so LoadDaten runs again here.
+    ''' Order matters: the room types load first, so setting the group, which fills the room list,
+    ''' loads that room's data and selects its type.
     ''' </summary>
     Private Sub fZeileEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            LoadComboOgrp()
             LoadZimmertypen()
+            LoadComboOgrp()
             LoadStruktur()
             LoadDaten()
             LoadComboLeistung()
@@ -247,7 +247,7 @@ Public Class FZeileEdit
     ''' </summary>
     Private Sub cmbZimmer_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbZeile.SelectedIndexChanged
         LoadDaten()
-        Dim Itemtyp As String = DBLayer.GetItemTypByAutoid(m_ds, cmbZeile.SelectedValue)
+        Dim Itemtyp As Integer = DBLayer.GetItemTypByAutoid(m_ds, cmbZeile.SelectedValue)
         cmbZimmertyp.SelectedValue = Itemtyp
         ' This must come after setting the room type, whose handler enables Save.
         cmdSave.Enabled = False
