@@ -36,7 +36,7 @@ Public Class FGrunddaten
                     tbDauer.Value = CDec(row("dauerTage"))
                 End If
 
-                tbSonstiges.Text = row("zimmer").ToString
+                tbSonstiges.Text = row("sonstiges").ToString
 
             End If
         Catch ex As Exception
