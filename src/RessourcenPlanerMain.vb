@@ -465,23 +465,25 @@ Public Class RessourcenPlanerMain
 
             tFormEinstellungen = New FEinstellungen(m_ds, GanttPlanner1.TotalHour, GanttPlanner1.RowPageSize, GanttPlanner1.HalfHourWidth, GanttPlanner1.LeftWidth, GanttPlanner1.ZoomLevel)
             tFormEinstellungen.StartPosition = FormStartPosition.CenterParent
-            AddHandler tFormEinstellungen.ev_MonatsanzeigeChanged, Sub() AnsichtAnpassen()
-            AddHandler tFormEinstellungen.ev_AnzeigeProSeite, Sub() AnsichtAnpassen()
-            AddHandler tFormEinstellungen.ev_ZoomFaktor, Sub() AnsichtAnpassen()
-            AddHandler tFormEinstellungen.ev_BreiteZimmerspalte, Sub() AnsichtAnpassen()
+            AddHandler tFormEinstellungen.ev_MonatsanzeigeChanged, Sub(quelle, args) AnsichtAnpassen(quelle)
+            AddHandler tFormEinstellungen.ev_AnzeigeProSeite, Sub(quelle, args) AnsichtAnpassen(quelle)
+            AddHandler tFormEinstellungen.ev_ZoomFaktor, Sub(quelle, args) AnsichtAnpassen(quelle)
+            AddHandler tFormEinstellungen.ev_BreiteZimmerspalte, Sub(quelle, args) AnsichtAnpassen(quelle)
             tFormEinstellungen.Show()
         Catch ex As Exception
             ShowError(GetType(RessourcenPlanerMain), "Fehler bei den Einstellungen " & ex.Message, ex)
         End Try
     End Sub
 
-    Private Sub AnsichtAnpassen()
+    Private Sub AnsichtAnpassen(Optional ByVal quelle As Object = Nothing)
         Try
+            ' The settings come from the FEinstellungen that raised the event, else from Verwaltung.
+            If quelle Is Nothing Then quelle = FormVerwaltung.UcEinstellungen1
             ' Same mapping as LoadDivDaten: pMonate times 31, e.g. 4 gives 124.
-            GanttPlanner1.TotalHour = FormVerwaltung.UcEinstellungen1.pMonate * 31
-            Zeilenanzeige(FormVerwaltung.UcEinstellungen1.pAnzeigeProSeite)
-            GanttPlanner1.HalfHourWidth = FormVerwaltung.UcEinstellungen1.pZoomfaktor
-            GanttPlanner1.LeftWidth = FormVerwaltung.UcEinstellungen1.pBreiteZimmerspalte
+            GanttPlanner1.TotalHour = quelle.pMonate * 31
+            Zeilenanzeige(quelle.pAnzeigeProSeite)
+            GanttPlanner1.HalfHourWidth = quelle.pZoomfaktor
+            GanttPlanner1.LeftWidth = quelle.pBreiteZimmerspalte
 
         Catch ex As Exception
             ShowError(GetType(RessourcenPlanerMain), "Fehler beim Darstellen " & ex.Message, ex)
