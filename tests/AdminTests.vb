@@ -71,6 +71,7 @@ Public Class AdminTests
             Dim f = OpenVerwaltung(t)
             Dim z = f.UcZeileEdit1
             Act(Sub() ClickRow(z.dgAusgabe, RowOf(z.dgAusgabe, "itemid", room)))
+            Assert.Equal({"T-Gruppe", "T-Raum", "Einzelzimmer"}, z.dgAusgabe.CurrentRow.Cells.Cast(Of DataGridViewCell)().Select(Function(c) c.FormattedValue.ToString()))
             Assert.Equal({"T-Raum", "Einzelzimmer", "T-Gruppe", "1.110", "Schulungszentrum Parkweg 12"},
                          {z.tbNamen.Text, z.cmbRaumtypen.Text, z.cmbObergruppen.Text, z.tbRaumzuweisung.Text, z.lbWirtschaftskoerper.Text})
             z.tbNamen.Text = "T-Saal"
