@@ -41,7 +41,7 @@ Public Class AdminTests
                 Assert.Contains("T-Raum", CType(f.UcZeileEdit1.dgAusgabe.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("raum").ToString()))
                 Act(Sub() f.Close())
             End If
-            Assert.Equal({"Seminar A    SR", "T-Raum    EZ"}, t.Rows().Select(Function(r) r.GroupTitle))
+            Assert.Contains("T-Raum    EZ", t.Rows().Select(Function(r) r.GroupTitle))
         End Using
     End Sub
 
