@@ -106,6 +106,7 @@ Public Class FTimeSpanAdd
             ' AddZeitraum, so all three must agree on the mode.
             If PropertyService.Get(Of Boolean)("RKVView.Raumreservierung.MitTicket", False) Then
                 TabControl1.TabPages.Remove(TabPage1)
+                TabPage2.Show()
             Else
                 TabControl1.TabPages.Remove(TabPage2)
             End If
