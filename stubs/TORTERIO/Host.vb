@@ -14,10 +14,11 @@ Namespace TORTERIO
         End Sub
     End Class
 
-    ''' <summary>Host settings, read from the appSettings of the running program's .config.</summary>
+    ''' <summary>Host settings, read anew on each call from the appSettings of the running program's .config.</summary>
     Public Class PropertyService
         Public Shared Function [Get](Of T)(key As String, defaultValue As T) As T
-            Dim value = ConfigurationManager.AppSettings(key)
+            Dim file As New ExeConfigurationFileMap With {.ExeConfigFilename = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile}
+            Dim value = ConfigurationManager.OpenMappedExeConfiguration(file, ConfigurationUserLevel.None).AppSettings.Settings(key)?.Value
             If value Is Nothing Then Return defaultValue
             Return CType(Convert.ChangeType(value, GetType(T)), T)
         End Function
@@ -171,9 +172,32 @@ Namespace TORTERIO.BLL
         Public Shared Sub AddCheckboxColumnToDG(dg As DataGridView, name As String, header As String, dataProperty As String,
                                                 width As Integer, autoSize As DataGridViewAutoSizeColumnsMode,
                                                 [readOnly] As Boolean, visible As Boolean, threeState As Boolean)
-            Dim col As New DataGridViewCheckBoxColumn With {.ThreeState = threeState}
+            Dim col As New DataGridViewCheckBoxColumn With {.CellTemplate = New NumberCheckBoxCell, .ThreeState = threeState}
             AddColumn(dg, col, name, header, dataProperty, width, autoSize, [readOnly], visible)
         End Sub
+
+        ''' <summary>
+        ''' A check box cell that takes a number bound to it as checked when not 0, as .NET does; Mono's
+        ''' cell shows a number as unchecked and a click can only check it.
+        ''' </summary>
+        Private Class NumberCheckBoxCell
+            Inherits DataGridViewCheckBoxCell
+
+            Protected Overrides Function GetFormattedValue(value As Object, rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle,
+                                                           valueConverter As ComponentModel.TypeConverter, formattedConverter As ComponentModel.TypeConverter,
+                                                           context As DataGridViewDataErrorContexts) As Object
+                If TypeOf value Is Integer Then Return CInt(value) <> 0
+                Return MyBase.GetFormattedValue(value, rowIndex, cellStyle, valueConverter, formattedConverter, context)
+            End Function
+
+            Protected Overrides Sub OnContentClick(e As DataGridViewCellEventArgs)
+                If TypeOf Value Is Integer AndAlso Not EditingCellValueChanged Then
+                    EditingCellFormattedValue = CInt(Value) <> 0
+                    EditingCellValueChanged = True
+                End If
+                MyBase.OnContentClick(e)
+            End Sub
+        End Class
 
         ''' <summary>Adds a button column named colDelete.</summary>
         Public Shared Sub AddDeleteColumnToDG(dg As DataGridView)
