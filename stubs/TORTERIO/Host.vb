@@ -177,24 +177,29 @@ Namespace TORTERIO.BLL
         End Sub
 
         ''' <summary>
-        ''' A check box cell that takes a number bound to it as checked when not 0, as .NET does; Mono's
-        ''' cell shows a number as unchecked and a click can only check it.
+        ''' A check box cell that shows and toggles a number bound to it as checked when not 0, as .NET
+        ''' does; Mono's cell reads a number as neither, shows it unchecked and a click only checks it.
         ''' </summary>
         Private Class NumberCheckBoxCell
             Inherits DataGridViewCheckBoxCell
 
-            Protected Overrides Function GetFormattedValue(value As Object, rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle,
-                                                           valueConverter As ComponentModel.TypeConverter, formattedConverter As ComponentModel.TypeConverter,
-                                                           context As DataGridViewDataErrorContexts) As Object
-                If TypeOf value Is Integer Then Return CInt(value) <> 0
-                Return MyBase.GetFormattedValue(value, rowIndex, cellStyle, valueConverter, formattedConverter, context)
-            End Function
-
-            Protected Overrides Sub OnContentClick(e As DataGridViewCellEventArgs)
-                If TypeOf Value Is Integer AndAlso Not EditingCellValueChanged Then
-                    EditingCellFormattedValue = CInt(Value) <> 0
+            ''' <summary>Mono's cell reads its edited value instead of the number once that is marked changed.</summary>
+            Private Sub Sync(value As Object)
+                If TypeOf value Is Integer AndAlso Not EditingCellValueChanged Then
+                    EditingCellFormattedValue = CInt(value) <> 0
                     EditingCellValueChanged = True
                 End If
+            End Sub
+
+            Protected Overrides Sub Paint(g As Graphics, clipBounds As Rectangle, cellBounds As Rectangle, rowIndex As Integer,
+                                          state As DataGridViewElementStates, value As Object, formattedValue As Object, errorText As String,
+                                          style As DataGridViewCellStyle, border As DataGridViewAdvancedBorderStyle, parts As DataGridViewPaintParts)
+                Sync(value)
+                MyBase.Paint(g, clipBounds, cellBounds, rowIndex, state, value, formattedValue, errorText, style, border, parts)
+            End Sub
+
+            Protected Overrides Sub OnContentClick(e As DataGridViewCellEventArgs)
+                Sync(Value)
                 MyBase.OnContentClick(e)
             End Sub
         End Class
