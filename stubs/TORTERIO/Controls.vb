@@ -45,7 +45,7 @@ End Namespace
 
 Namespace TORTERIO.BLL.Persons
 
-    ''' <summary>A small dialog listing T_FMS_PERSON; PNRs and Names hold the choice, each followed by ";".</summary>
+    ''' <summary>A small dialog listing T_FMS_PERSON; PNRs holds the chosen number followed by ";", Names the name as PNRs2Names gives it.</summary>
     Public Class PersonSelector
         Private ReadOnly m_ds As TORTERIODataSource
         Private ReadOnly m_Table As String
@@ -70,7 +70,7 @@ Namespace TORTERIO.BLL.Persons
                 Dim result = frm.ShowDialog(owner)
                 If result = DialogResult.OK AndAlso list.SelectedValue IsNot Nothing Then
                     PNRs = list.SelectedValue.ToString() & ";"
-                    Names = list.Text & ";"
+                    Names = list.Text
                 End If
                 Return result
             End Using
