@@ -14,10 +14,11 @@ Namespace TORTERIO
         End Sub
     End Class
 
-    ''' <summary>Host settings, read from the appSettings of the running program's .config.</summary>
+    ''' <summary>Host settings, read anew on each call from the appSettings of the running program's .config.</summary>
     Public Class PropertyService
         Public Shared Function [Get](Of T)(key As String, defaultValue As T) As T
-            Dim value = ConfigurationManager.AppSettings(key)
+            Dim file As New ExeConfigurationFileMap With {.ExeConfigFilename = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile}
+            Dim value = ConfigurationManager.OpenMappedExeConfiguration(file, ConfigurationUserLevel.None).AppSettings.Settings(key)?.Value
             If value Is Nothing Then Return defaultValue
             Return CType(Convert.ChangeType(value, GetType(T)), T)
         End Function
@@ -171,9 +172,37 @@ Namespace TORTERIO.BLL
         Public Shared Sub AddCheckboxColumnToDG(dg As DataGridView, name As String, header As String, dataProperty As String,
                                                 width As Integer, autoSize As DataGridViewAutoSizeColumnsMode,
                                                 [readOnly] As Boolean, visible As Boolean, threeState As Boolean)
-            Dim col As New DataGridViewCheckBoxColumn With {.ThreeState = threeState}
+            Dim col As New DataGridViewCheckBoxColumn With {.CellTemplate = New NumberCheckBoxCell, .ThreeState = threeState}
             AddColumn(dg, col, name, header, dataProperty, width, autoSize, [readOnly], visible)
         End Sub
+
+        ''' <summary>
+        ''' A check box cell that shows and toggles a number bound to it as checked when not 0, as .NET
+        ''' does; Mono's cell reads a number as neither, shows it unchecked and a click only checks it.
+        ''' </summary>
+        Private Class NumberCheckBoxCell
+            Inherits DataGridViewCheckBoxCell
+
+            ''' <summary>Mono's cell reads its edited value instead of the number once that is marked changed.</summary>
+            Private Sub Sync(value As Object)
+                If TypeOf value Is Integer AndAlso Not EditingCellValueChanged Then
+                    EditingCellFormattedValue = CInt(value) <> 0
+                    EditingCellValueChanged = True
+                End If
+            End Sub
+
+            Protected Overrides Sub Paint(g As Graphics, clipBounds As Rectangle, cellBounds As Rectangle, rowIndex As Integer,
+                                          state As DataGridViewElementStates, value As Object, formattedValue As Object, errorText As String,
+                                          style As DataGridViewCellStyle, border As DataGridViewAdvancedBorderStyle, parts As DataGridViewPaintParts)
+                Sync(value)
+                MyBase.Paint(g, clipBounds, cellBounds, rowIndex, state, value, formattedValue, errorText, style, border, parts)
+            End Sub
+
+            Protected Overrides Sub OnContentClick(e As DataGridViewCellEventArgs)
+                Sync(Value)
+                MyBase.OnContentClick(e)
+            End Sub
+        End Class
 
         ''' <summary>Adds a button column named colDelete.</summary>
         Public Shared Sub AddDeleteColumnToDG(dg As DataGridView)
