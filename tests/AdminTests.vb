@@ -294,15 +294,6 @@ Public Class AdminTests
         Return TestHost.Scalar(text)
     End Function
 
-    ''' <summary>Runs a user action; its dialogs get the answers in turn, and their texts are returned.</summary>
-    Private Shared Function Act(action As Action, ParamArray answers As DialogResult()) As List(Of String)
-        Dim d As New Dialogs
-        For Each a In answers
-            d.Answer(a)
-        Next
-        Return d.Run(action)
-    End Function
-
     Private Shared Function OpenVerwaltung(t As TestHost) As FVerwaltung
         Act(Sub() t.Main.cmdVerwaltung.PerformClick())
         Return Application.OpenForms.OfType(Of FVerwaltung)().Last()

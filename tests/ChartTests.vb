@@ -24,10 +24,6 @@ Public Class ChartTests
                         "delete from t_tp_einstellungen where chuid = -1")
     End Sub
 
-    Private Shared Sub Act(action As Action)
-        Call New Dialogs().Run(action)
-    End Sub
-
     Private Function Book(room As Integer, start As Date, [end] As Date, status As Integer) As Integer
         Return CInt(TestHost.Scalar(String.Format("insert into t_tp_items_points (itemrefid, pointname, starttime, endtime, status) " &
                                                   "values ({0}, 'Gast', '{1:yyyy-MM-dd HH:mm}', '{2:yyyy-MM-dd HH:mm}', {3}) returning autoid", room, start, [end], status)))

@@ -70,6 +70,15 @@ Public Class Dialogs
         Return Me
     End Function
 
+    ''' <summary>Runs a user action; its message boxes get the answers in turn, and the dialogs' texts are returned.</summary>
+    Public Shared Function Act(action As Action, ParamArray answers As DialogResult()) As List(Of String)
+        Dim d As New Dialogs
+        For Each a In answers
+            d.Answer(a)
+        Next
+        Return d.Run(action)
+    End Function
+
     ''' <summary>Runs the action, answers its dialogs and returns their texts (a message box's message, else the title).</summary>
     Public Function Run(action As Action) As List(Of String)
         Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
