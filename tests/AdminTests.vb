@@ -154,6 +154,36 @@ Public Class AdminTests
         End Using
     End Sub
 
+    ''' <summary>An edit typed into a grid's first row is saved when Speichern is clicked, the click leaving the grid.</summary>
+    <Fact>
+    Public Sub AnEditInTheFirstRowIsSavedWhenTheClickOnSpeichernLeavesTheGrid()
+        Dim room = NewRoom()
+        Sql("insert into t_tp_items_leistung (itemrefid, namederleistung) values (" & room & ", 'Parkplatz'); insert into t_tp_items_typ (typkurz, typlang) values ('T-A', '')")
+        Using t As New TestHost
+            Dim f = OpenVerwaltung(t)
+            Dim z = f.UcZeileEdit1
+            Act(Sub() ClickRow(z.dgAusgabe, RowOf(z.dgAusgabe, "itemid", room)))
+            Act(Sub() z.TabControl1.SelectedTab = z.tabAusstattung)
+            TypeAndSave(z.dgLeistungen, "colBemerkung", "neben Eingang")
+            Act(Sub() f.TabControl1.SelectedTab = f.tpRoomTypes)
+            TypeAndSave(f.UcTypenEdit1.dgTypen, "colPersAnzahl", "4")
+            Assert.Equal("neben Eingang 4", Sql("select bemerkung || ' ' || (select personenanzahl from t_tp_items_typ where typkurz = 'T-A') from t_tp_items_leistung where itemrefid = " & room))
+            Act(Sub() f.Close())
+        End Using
+    End Sub
+
+    Private Shared Sub TypeAndSave(dg As DataGridView, column As String, text As String)
+        Dim save = Find(Of Button)(dg.FindForm(), "cmdSave")
+        dg.Focus()
+        dg.CurrentCell = dg.Rows(0).Cells(column)
+        dg.BeginEdit(True)
+        dg.EditingControl.Text = text
+        Act(Sub()
+                save.Focus()
+                save.PerformClick()
+            End Sub, DialogResult.OK)
+    End Sub
+
     <Theory>
     <InlineData("Verwaltung")>
     <InlineData("FEinstellungen")>

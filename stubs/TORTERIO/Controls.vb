@@ -6,6 +6,12 @@ Namespace TORTERIO
 
     Public Class TORTERIO_DataGridView
         Inherits DataGridView
+
+        ''' <summary>Leaving the grid hands the current row's finished edit to its data source, as on .NET.</summary>
+        Protected Overrides Sub OnValidated(e As EventArgs)
+            MyBase.OnValidated(e)
+            If DataSource IsNot Nothing AndAlso BindingContext IsNot Nothing Then BindingContext(DataSource, DataMember).EndCurrentEdit()
+        End Sub
     End Class
 
 End Namespace
