@@ -238,9 +238,9 @@ Public Class FTimeSpanAdd
 
             If tbZeitspanne.Text <> String.Empty Then
                 ' With several rooms assigned, one record is written per room key, and the
-                ' date-order and duplicate checks are skipped. An empty selection saves nothing
-                ' and shows no message.
-                If tbMehrfachzuweisungen.Tag IsNot Nothing Then
+                ' date-order and duplicate checks are skipped. An empty selection saves for this
+                ' room as without it.
+                If tbMehrfachzuweisungen.Tag IsNot Nothing AndAlso CType(tbMehrfachzuweisungen.Tag, Dictionary(Of String, String)).Count > 0 Then
 
                     For Each refid As String In CType(tbMehrfachzuweisungen.Tag, Dictionary(Of String, String)).Keys
                         AddZeitraum(refid)
@@ -325,8 +325,8 @@ Public Class FTimeSpanAdd
 
                 ' Ticket mode stores the dates exactly as taken from the control, including their
                 ' times.
-                iup.AddDataParameter("starttime", dtpAnreise.Value)
-                iup.AddDataParameter("endtime", dtpAbreise.Value)
+                iup.AddDataParameter("starttime", UcRaumreservierung1.Data("StartTime"))
+                iup.AddDataParameter("endtime", UcRaumreservierung1.Data("EndTime"))
             Else
                 Dim anreisedatum As Date
                 ' New Date rejects hour 24, so 24 is stored as 00:00 of the next day and the
@@ -438,11 +438,10 @@ Public Class FTimeSpanAdd
 
     Private Sub dtpAbreise_ValueChanged(sender As Object, e As EventArgs)
         If dtpAbreise.Value > dtpAnreise.Value Then
-            Dim CurTimeSpan As TimeSpan = dtpAbreise.Value - dtpAnreise.Value
+            Dim CurTimeSpan As TimeSpan = dtpAbreise.Value.Date - dtpAnreise.Value.Date
             If CurTimeSpan.Days > 0 Then
-                ' Days drops the time part, and tbNacht_ValueChanged then rebuilds departure from
-                ' it. Example: arrival on the 1st at 10:00 and departure on the 4th at 09:00 give
-                ' 2 days 23 hours, so 2 nights, and departure becomes the 3rd at 10:00.
+                ' The nights are the calendar days between arrival and departure day. Example:
+                ' arrival on the 1st at 10:00 and departure on the 4th at 09:00 give 3 nights.
                 tbNacht.Value = CurTimeSpan.Days
             Else
                 tbNacht.Value = 1

@@ -178,8 +178,8 @@ Public Class ucRaumreservierung
         m_Data.Item("TEILNEHMER_PNR") = TeilnehmerPNR
 
         m_Data.Item("TEILNEHMER_NAME") = txtTeilnehmer.Text
-        ' This is the combo's ID column, or Nothing when no company is selected.
-        m_Data.Item("TEILNEHMER_FIRMA") = cmbFirma.SelectedValue
+        ' This is the combo's ID column, or DBNull when no company is selected.
+        m_Data.Item("TEILNEHMER_FIRMA") = If(cmbFirma.SelectedValue, DBNull.Value)
         m_Data.Item("TEILNEHMER_ANZAHL") = nudTeilnehmerAnzahl.Value
     End Sub
   

@@ -66,6 +66,12 @@ Public Class BookingTests
                                      End Sub, answers)
     End Function
 
+    ''' <summary>Clicks the "Mehrfachzuweisungen" link.</summary>
+    Shared Sub Link(a As FTimeSpanAdd)
+        a.llMehrfachzuweisung.GetType().GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).
+            Invoke(a.llMehrfachzuweisung, {New LinkLabelLinkClickedEventArgs(a.llMehrfachzuweisung.Links(0))})
+    End Sub
+
     Function Saved(Optional cols As String = "*") As DataTable
         Return TestHost.Ds.RunQuery("select " & cols & " from t_tp_items_points where autoid > " & m_Max & " order by autoid")
     End Function
@@ -118,13 +124,11 @@ Public Class BookingTests
         Using t As New TestHost
             Pick(t, 2, 20)
             Dim counts As New List(Of String), texts As New List(Of String)
-            Dim link = Sub(a As FTimeSpanAdd) a.llMehrfachzuweisung.GetType().GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).
-                Invoke(a.llMehrfachzuweisung, {New LinkLabelLinkClickedEventArgs(a.llMehrfachzuweisung.Links(0))})
             Dim msgs = Add(t, Sub(a)
                                   a.tbZeitspanne.Text = "Seminargruppe"
-                                  link(a)
+                                  Link(a)
                                   texts.Add(a.tbMehrfachzuweisungen.Text)
-                                  link(a)
+                                  Link(a)
                                   texts.Add(a.tbMehrfachzuweisungen.Text)
                               End Sub,
                            New Action(Of Form)(Sub(f)
@@ -161,15 +165,16 @@ Public Class BookingTests
             Dim loaded = ""
             Dim msgs = Open(Of FTimeSpanAdd)(Sub() t.Main.cmsBearbeiten.PerformClick(),
                                              Sub(a)
-                                                 loaded = String.Join("|", a.Text, a.tbZeitspanne.Text, a.cbAnH.Text, a.RadVP.Checked, a.tbBezahlt.Text,
+                                                 loaded = String.Join("|", a.Text, a.tbZeitspanne.Text, a.cbAnH.Text, a.tbNacht.Value, a.RadVP.Checked, a.tbBezahlt.Text,
                                                                       a.tbPreis.Text, a.dgLeistungen.Rows(0).Cells("colIsAssigned").Value, a.llMehrfachzuweisung.Enabled)
                                                  a.tbZeitspanne.Text = "Herr und Frau Lang"
                                                  a.tbErwachsene.Value = 2
                                                  a.cmdAdd.PerformClick()
                                              End Sub, DialogResult.OK)
             Assert.Equal({"Speichern erfolgreich"}, msgs)
-            Assert.Equal("Zeitspanne bearbeiten (Raum Zimmer 1)|Herr Lang|14|True|Kasse|90|True|False", loaded)
-            Assert.Equal({id, "Herr und Frau Lang", 2, "VP", "1;"}, Saved("autoid, pointname, persanzahl, verpflegung, leistungen").Rows(0).ItemArray)
+            Assert.Equal("Zeitspanne bearbeiten (Raum Zimmer 1)|Herr Lang|14|2|True|Kasse|90|True|False", loaded)
+            Assert.Equal({id, "Herr und Frau Lang", 2, "VP", "1;", 2, Today.AddDays(10).AddHours(14), Today.AddDays(12).AddHours(9)},
+                         Saved("autoid, pointname, persanzahl, verpflegung, leistungen, dauertage, starttime, endtime").Rows(0).ItemArray)
             Assert.Equal(1L, TestHost.Scalar("select count(*) from t_pm_event where objectkey = " & id.ToString))
         End Using
     End Sub
@@ -193,7 +198,7 @@ Public Class BookingTests
                                                           u.cmbFirma.Items.Count)
                                       u.txtBezeichnung.Text = "Schulung"
                                       u.dtpVon.Value = Today.AddDays(12).AddHours(8)
-                                      u.dtpBis.Value = Today.AddDays(12).AddHours(17)
+                                      u.dtpBis.Value = Today.AddDays(14).AddHours(17)
                                       u.rbVar3.Checked = True
                                       u.cmbFirma.SelectedValue = 2
                                       u.nudTeilnehmerAnzahl.Value = 12
@@ -204,7 +209,7 @@ Public Class BookingTests
                                                                End Sub), DialogResult.OK)
                 Assert.Equal({"Person auswählen", "Speichern erfolgreich"}, msgs)
                 Assert.Equal("Raumreservierung|True|True|True,False,True|2", shown)
-                Assert.Equal({"Schulung", Today.AddDays(12).AddHours(8), Today.AddDays(12).AddHours(17), 3, "P1002;", "Huber Markus", "+43 1 4000 202", 2, 12},
+                Assert.Equal({"Schulung", Today.AddDays(12).AddHours(8), Today.AddDays(14).AddHours(17), 3, "P1002;", "Huber Markus", "+43 1 4000 202", 2, 12},
                              Saved("pointname, starttime, endtime, variante, person_pnr, person_name, person_tel, teilnehmer_firma, teilnehmer_anzahl").Rows(0).ItemArray)
                 Pick(t, 0, 12)
                 Open(Of FTimeSpanAdd)(Sub() t.Main.cmsBearbeiten.PerformClick(),
@@ -212,13 +217,50 @@ Public Class BookingTests
                                           Dim u = a.UcRaumreservierung1
                                           shown = String.Join("|", u.txtBezeichnung.Text, u.dtpBis.Value, u.rbVar3.Checked, u.cmbFirma.Text, u.nudTeilnehmerAnzahl.Value, u.txtPersEmail.Text)
                                       End Sub)
-                Assert.Equal("Schulung|" & Today.AddDays(12).AddHours(17) & "|True|Donau Technik KG|12|markus.huber@example.org", shown)
+                Assert.Equal("Schulung|" & Today.AddDays(14).AddHours(17) & "|True|Donau Technik KG|12|markus.huber@example.org", shown)
             End Using
         Finally
             Setting("RKVView.Raumreservierung.MitTicket", oldTicket)
             Setting("RKVView.Ressourcenplaner.PfadFuerRaumfotos", oldFotos)
             IO.Directory.Delete(dir, True)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub TicketModeEditsABookingSavedWithoutTicketData()
+        Dim id = TestHost.Scalar("insert into t_tp_items_points (itemrefid, pointname, starttime, endtime, status, persanzahl, persanzahlerw, " &
+            "persanzahlkinder, dauertage, leistungen) values (1, 'Frau Ott', current_date + 20 + time '15:00', current_date + 22 + time '09:00', 3, 1, 1, 0, 2, '1;') returning autoid")
+        Dim oldTicket = Setting("RKVView.Raumreservierung.MitTicket", "true")
+        Try
+            Using t As New TestHost
+                Pick(t, 0, 21)
+                Dim shown = ""
+                Dim msgs = Open(Of FTimeSpanAdd)(Sub() t.Main.cmsBearbeiten.PerformClick(),
+                                                 Sub(a)
+                                                     shown = a.UcRaumreservierung1.txtBezeichnung.Text & "|" & a.UcRaumreservierung1.dtpBis.Value
+                                                     a.cmdAdd.PerformClick()
+                                                 End Sub, DialogResult.OK)
+                Assert.Equal({"Speichern erfolgreich"}, msgs)
+                Assert.Equal("Frau Ott|" & Today.AddDays(22).AddHours(9), shown)
+                Assert.Equal({id, Today.AddDays(20).AddHours(15), Today.AddDays(22).AddHours(9), 2, "1;", DBNull.Value},
+                             Saved("autoid, starttime, endtime, dauertage, leistungen, teilnehmer_firma").Rows(0).ItemArray)
+            End Using
+        Finally
+            Setting("RKVView.Raumreservierung.MitTicket", oldTicket)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AClearedSeveralRoomsChoiceSavesForTheChartsRoom()
+        Using t As New TestHost
+            Pick(t, 0, 25)
+            Dim msgs = Add(t, Sub(a)
+                                  a.tbZeitspanne.Text = "Herr Berger"
+                                  Link(a)
+                              End Sub, New Action(Of Form)(Sub(f) CType(f, FMehrfachzuweisung).cmdClose.PerformClick()), DialogResult.Yes, DialogResult.OK)
+            Assert.Equal({"Mehrfachzuweisung", "Achtung über den Schließen Button werden die Zuweisungen gelöscht!" & vbNewLine & "Wollen Sie wirklich schließen?", "Speichern erfolgreich"}, msgs)
+            Assert.Equal({"1 Herr Berger"}, Saved("itemrefid, pointname").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)))
+        End Using
     End Sub
 
     ''' <summary>The checks on saving: each shows its message and saves nothing; the duplicate check asks first.</summary>
@@ -239,10 +281,10 @@ Public Class BookingTests
         End Using
     End Sub
 
-    ''' <summary>Moving the departure sets the nights (3 before) to its whole days, at least one, and the departure to arrival plus nights.</summary>
+    ''' <summary>Moving the departure sets the nights (3 before) to the calendar days from arrival day to departure day, at least one; changed nights put the departure at arrival plus nights.</summary>
     <Theory>
     <InlineData(0, 96, 4, 96)>
-    <InlineData(10, 71, 2, 48)>
+    <InlineData(10, 71, 3, 71)>
     <InlineData(10, 2, 1, 24)>
     Public Sub DepartureSetsTheNights(arrivalHour As Integer, departureHours As Integer, nights As Integer, staysHours As Integer)
         Using t As New TestHost
