@@ -236,11 +236,12 @@ Public Class DBLayer
 
             sql += "where itemRefId = " & itemRefId & vbNewLine
 
-            ' Only bookings lying wholly inside the range are returned. For a range of 1 to 31
-            ' March, a stay from 28 March to 2 April is left out. Time of day is dropped from
-            ' both bounds. Style 104 reads dd.mm.yyyy, so the text of DtVon.Date and
-            ' DtBis.Date, formatted by the current culture, must come out in that form.
-            sql += " and convert(datetime,starttime,104) >=convert(datetime,'" & DtVon.Date & "',104) and convert(datetime,endtime,104) <=convert(datetime,'" & DtBis.Date & "',104)" & vbNewLine
+            ' Every booking that overlaps the range is returned. For a range of 1 to 31 March, a
+            ' stay from 28 March to 2 April is included. Time of day is dropped from both bounds,
+            ' so the range runs to the end of DtBis's day. Style 104 reads dd.mm.yyyy, so the
+            ' text of DtVon.Date and DtBis.Date, formatted by the current culture, must come out
+            ' in that form.
+            sql += " and convert(datetime,endtime,104) >convert(datetime,'" & DtVon.Date & "',104) and convert(datetime,starttime,104) <convert(datetime,'" & DtBis.Date.AddDays(1) & "',104)" & vbNewLine
 
             Return ds.RunQuery(sql)
         Catch ex As Exception

@@ -73,8 +73,8 @@ Public Class FEinstellungen
             InitializeComponent()
 
             ' These assignments fire the ValueChanged handlers before the caller can subscribe, so
-            ' those events go unheard. A value equal to the designer default fires nothing and
-            ' leaves its property at 0.
+            ' those events go unheard. A value equal to the designer default fires nothing; its
+            ' property keeps that default, set when InitializeComponent assigned it.
             NUpDownZoomfaktorTage.Value = ZoomfaktorTage
             NupDownEintraegeZimmer.Value = ZoomfaktorZimmer
             ' Divided by 31, so 124 becomes 4. The result must lie within 1 to 36 or the setter
@@ -96,11 +96,12 @@ Public Class FEinstellungen
             If dTable.Rows.Count > 0 Then
                 Dim Row As DataRow = dTable.Rows(0)
                 Dim Zeit As Date = Row.Item("ankunftszeit")
-                cbAnH.Text = Zeit.Hour
+                ' The hour list runs from 1 to 24, so midnight shows as 24.
+                cbAnH.Text = If(Zeit.Hour = 0, 24, Zeit.Hour)
                 cbAnMin.Text = Zeit.Minute
 
                 Zeit = Row.Item("abreisezeit")
-                cbAbH.Text = Zeit.Hour
+                cbAbH.Text = If(Zeit.Hour = 0, 24, Zeit.Hour)
                 cbAbMin.Text = Zeit.Minute
             End If
         Catch ex As Exception
@@ -166,9 +167,9 @@ Public Class FEinstellungen
         Try
 
 
-            'Zeit
-            Dim Ankunft As New Date(Now.Year, Now.Month, Now.Day, cbAnH.Text, cbAnMin.Text, 0)
-            Dim Abreise As New Date(Now.Year, Now.Month, Now.Day, cbAbH.Text, cbAbMin.Text, 0)
+            'Zeit: hour 24 is 00:00 of the next day
+            Dim Ankunft As Date = Now.Date.AddHours(cbAnH.Text).AddMinutes(cbAnMin.Text)
+            Dim Abreise As Date = Now.Date.AddHours(cbAbH.Text).AddMinutes(cbAbMin.Text)
 
 
             'Speichern

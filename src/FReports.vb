@@ -266,7 +266,7 @@ Public Class FReports
                 ' Value2 only replaces values.
                 xlSheet.Range("A1:" & maxcol & dt.Rows.Count + 10 & "").Value2 = alldata
                 xlSheet.Columns("A:B").EntireColumn.AutoFit
-                xlSheet.Columns("C:A" & maxcol & "").Columnwidth = 5
+                xlSheet.Columns("C:" & maxcol & "").Columnwidth = 5
                 MsgBox("Report erfolgreich", MsgBoxStyle.Information)
             End If
         Catch ex As Exception

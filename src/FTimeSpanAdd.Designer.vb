@@ -287,7 +287,7 @@ Partial Class FTimeSpanAdd
         '
         'dtpBezahlt
         '
-        Me.dtpBezahlt.Format = System.Windows.Forms.DateTimePickerFormat.Time
+        Me.dtpBezahlt.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.dtpBezahlt.Location = New System.Drawing.Point(514, 147)
         Me.dtpBezahlt.Name = "dtpBezahlt"
         Me.dtpBezahlt.Size = New System.Drawing.Size(79, 20)

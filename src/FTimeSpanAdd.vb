@@ -34,7 +34,7 @@ Public Class FTimeSpanAdd
             dgLeistungen.AutoGenerateColumns = False
             dtpAnreise.Value = StartDate
             AddHandler dtpAbreise.ValueChanged, AddressOf dtpAbreise_ValueChanged
-            If StartDate = EndDate.Date Then
+            If StartDate.Date = EndDate.Date Then
                 ' Default Abreise auf den 2 Tag wenn Ressource viertelstündlich ausgwählt wurde.
                 ' Der Wert wird über das Ganttdiagramm gesteuert, wenn dort nur ein kurzer Zeitraum markiert wurde.
                 dtpAbreise.Value = EndDate.AddDays(1)
@@ -178,7 +178,7 @@ Public Class FTimeSpanAdd
                 tbPreis.Text = DBLayer.GetPreisByZimmerId(m_ds, m_RefID)
                 If dt.Rows.Count > 0 Then
                     Dim hour As Date = dt.Rows(0)("ankunftszeit")
-                    cbAnH.Text = hour.Hour
+                    cbAnH.Text = If(hour.Hour = 0, 24, hour.Hour)
                     cbAnMin.Text = hour.Minute
                 Else
                     ' Without Gantt settings, arrival defaults to 15 o'clock and the minute stays
@@ -205,7 +205,10 @@ Public Class FTimeSpanAdd
                     Dim files() As String = System.IO.Directory.GetFiles(PropertyService.Get(Of String) _
                         ("RKVView.Ressourcenplaner.PfadFuerRaumfotos", "c:\temp"), rkvId & ".*")
                     If files.Length > 0 Then
-                        UcRaumreservierung1.pbRoomImg.Image = Image.FromFile(files(0))
+                        ' A copy is shown, so the file is not kept open.
+                        Using img As Image = Image.FromFile(files(0))
+                            UcRaumreservierung1.pbRoomImg.Image = New Bitmap(img)
+                        End Using
                     End If
                 End If
             End If

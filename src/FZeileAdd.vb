@@ -52,7 +52,7 @@ Public Class FZeileAdd
                 MsgBox("Textbox muss ausgfüllt werden", MsgBoxStyle.Information)
             End If
         Catch ex As Exception
-
+            TORTERIO.LogHandler.ShowError(GetType(FZeileAdd), "Fehler beim Hinzufügen." & ex.Message, ex)
         End Try
     End Sub
 

@@ -190,6 +190,20 @@ Public Class FZeileEdit
                 End If
             Next
 
+            ' A ticked layout variant is assigned to the room, an unticked one removed.
+            Dim dtVar As DataTable = dgAufstellung.DataSource
+            For Each row As DataRow In dtVar.Rows
+                If row.RowState = DataRowState.Modified AndAlso CBool(row("IsAssigned")) <> CBool(row("IsAssigned", DataRowVersion.Original)) Then
+                    If CBool(row("IsAssigned")) Then
+                        Sql = "insert into T_TP_ITEMS_VARIANTEN (ITEM_ID, VARIANTE_ID, maxanzahlsitzplaetze) values (@itemid, @varianteid, 0)"
+                    Else
+                        Sql = "delete from T_TP_ITEMS_VARIANTEN where ITEM_ID = @itemid and VARIANTE_ID = @varianteid"
+                    End If
+                    m_ds.ExcecuteNonQuery(Sql, New System.Data.Common.DbParameter() {m_ds.GetNewParameter("@itemid", cmbZeile.SelectedValue), m_ds.GetNewParameter("@varianteid", row("AutoID"))})
+                End If
+            Next
+            dtVar.AcceptChanges()
+
             MsgBox("Speichern erfolgreich", MsgBoxStyle.Information)
             cmdSave.Enabled = False
         Catch ex As Exception

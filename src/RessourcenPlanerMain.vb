@@ -99,6 +99,7 @@ Public Class RessourcenPlanerMain
             tbJahr.Value() = Now.Year()
             ' The month list holds January to December at indexes 0 to 11. Example: March gives
             ' index 2.
+            RemoveHandler cmbMonate.SelectedIndexChanged, AddressOf cmbMonate_SelectedIndexChanged
             cmbMonate.SelectedIndex() = Now.Month - 1
             AddHandler cmbMonate.SelectedIndexChanged, AddressOf cmbMonate_SelectedIndexChanged
             ' Setting tbJahr above raises its ValueChanged and moves StartTime. This line runs
@@ -444,6 +445,7 @@ Public Class RessourcenPlanerMain
             formEditZeile.Text = constNameFuerZeile & " bearbeiten "
 
             formEditZeile.ShowDialog()
+            ReloadGantt()
         Catch ex As Exception
             ShowError(GetType(RessourcenPlanerMain), "Fehler beim Bearbeiten einer Zeile " & ex.Message, ex)
         End Try

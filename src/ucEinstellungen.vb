@@ -90,10 +90,11 @@ Public Class ucEinstellungen
             If ganttEinstellungen.Rows.Count > 0 Then
                 Dim oRow As DataRow = ganttEinstellungen.Rows(0)
                 Dim arrzeit As Date = CDate(oRow("ankunftszeit"))
-                cbAnH.Text = arrzeit.Hour
+                ' The hour list runs from 1 to 24, so midnight shows as 24.
+                cbAnH.Text = If(arrzeit.Hour = 0, 24, arrzeit.Hour)
                 cbAnMin.Text = arrzeit.Minute
                 Dim abzeit As Date = CDate(oRow("abreisezeit"))
-                cbAbH.Text = abzeit.Hour
+                cbAbH.Text = If(abzeit.Hour = 0, 24, abzeit.Hour)
                 cbAbMin.Text = abzeit.Minute
             End If
         Catch ex As Exception
@@ -147,11 +148,11 @@ Public Class ucEinstellungen
 
     Friend Sub Speichern()
         Try
-            ' Only hour and minute are kept; today's date fills the rest. DateTime takes hours 0
-            ' to 23 only, and an empty combo makes CInt throw; either way the error is logged and
-            ' nothing is saved.
-            Dim dateAn As New DateTime(Now.Year, Now.Month, Now.Day, CInt(cbAnH.Text), CInt(cbAnMin.Text), 0)
-            Dim dateAb As New DateTime(Now.Year, Now.Month, Now.Day, CInt(cbAbH.Text), CInt(cbAbMin.Text), 0)
+            ' Only hour and minute are kept; today's date fills the rest, and hour 24 is 00:00
+            ' of the next day. An empty combo makes CInt throw; the error is logged and nothing
+            ' is saved.
+            Dim dateAn As DateTime = Now.Date.AddHours(CInt(cbAnH.Text)).AddMinutes(CInt(cbAnMin.Text))
+            Dim dateAb As DateTime = Now.Date.AddHours(CInt(cbAbH.Text)).AddMinutes(CInt(cbAbMin.Text))
 
             ' A False result gives no message to the user.
             If DBLayer.SaveGanttEinstellungen(m_ds, Convert.ToInt32(NupDownEintraegeZimmer.Value), Convert.ToInt32(NUpDownZoomfaktorTage.Value), Convert.ToInt32(NUpDownTage.Value), dateAn, dateAb, Convert.ToInt32(tbBreiteZimmerspalte.Value), m_ZoomLevel) = True Then

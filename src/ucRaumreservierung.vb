@@ -43,8 +43,7 @@ Public Class ucRaumreservierung
         End Get
         Set(value As Integer)
             m_RaumID = value
-            ' Every assignment reruns the layout query. The layout buttons start hidden in the
-            ' designer, and this only ever makes buttons visible.
+            ' Every assignment reruns the layout query, which shows only this room's layouts.
             LoadVarianten()
         End Set
     End Property
@@ -69,6 +68,9 @@ Public Class ucRaumreservierung
 
     Private Sub LoadVarianten()
         ' A room ID of zero or below skips the query and shows no layouts.
+        For Each rb As RadioButton In {rbVar1, rbVar2, rbVar3, rbVar4, rbVar5}
+            rb.Visible = False
+        Next
         If RaumID > 0 Then
 
             ' The left join keeps every layout. IsAssigned is 1 when the room has a matching row
@@ -108,6 +110,9 @@ Public Class ucRaumreservierung
             Dim varInt As Integer = 0
             ' A DBNull or non-numeric value leaves varInt at 0, so no layout is checked.
             Integer.TryParse(m_Data.Item("VARIANTE").ToString, varInt)
+            For Each rb As RadioButton In {rbVar1, rbVar2, rbVar3, rbVar4, rbVar5}
+                rb.Checked = False
+            Next
             Select Case varInt
                 Case Is = 1
                     rbVar1.Checked = True

@@ -223,8 +223,10 @@ Public Class ucZeileEdit
             m_dt_Raum = m_ds.RunQuery(sqltxt)
             dgAusgabe.DataSource = m_dt_Raum
 
-            Dim row As DataRowView = dgAusgabe.SelectedRows(0).DataBoundItem
-            LoadDatenDetails(row("itemid"))
+            If dgAusgabe.SelectedRows.Count > 0 Then
+                Dim row As DataRowView = dgAusgabe.SelectedRows(0).DataBoundItem
+                LoadDatenDetails(row("itemid"))
+            End If
         Catch ex As Exception
             LogHandler.ShowError(GetType(ucZeileEdit), "Fehler beim Laden der Daten(Räume) " & vbNewLine & ex.Message, ex)
         End Try
@@ -252,7 +254,7 @@ Public Class ucZeileEdit
         Try
             '=== Allgemeine Daten
             Dim sqltxt As String = ""
-            Dim preis As Decimal = Decimal.Parse(tbPreis.Text.ToString.Replace(",", "."), System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture)
+            Dim preis As Decimal = If(tbPreis.Text.Trim = String.Empty, 0D, Decimal.Parse(tbPreis.Text.ToString.Replace(",", "."), System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture))
             sqltxt = "update t_tp_items Set itemname='" & tbNamen.Text.Replace("'", "''") & "', preis=" & preis.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & vbNewLine
             sqltxt &= "PNR ='" & Convert.ToString(m_PersPNR).Replace("'", "''") & "',rkv_id='" & Convert.ToString(tbRaumzuweisung.Tag).Replace("'", "''") & "'" & vbNewLine
             sqltxt &= ",itemtyp =" & cmbRaumtypen.SelectedValue & vbNewLine
@@ -349,6 +351,7 @@ Public Class ucZeileEdit
         If frm.ShowDialog() = DialogResult.OK Then
             LoadDatenRaum()
         End If
+        frm.Dispose()
     End Sub
 
 

@@ -137,6 +137,22 @@ Public Class AdminTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FZeileEditWritesTheTickedLayoutVariantsOnSave()
+        Dim room = NewRoom()
+        Using t As New TestHost
+            Dim f = Open(t, "FZeileEdit", Sql("select ogroupid from t_tp_items where autoid = " & room))
+            Dim dg = Find(Of DataGridView)(f, "dgAufstellung")
+            Dim assigned = "select string_agg(variante_id::text, ',') from t_tp_items_varianten where item_id = " & room
+            For Each ticked In {True, False}
+                Act(Sub() Edit(dg, 1, "colAssigned", ticked))
+                Act(Sub() Find(Of Button)(f, "cmdSave").PerformClick(), DialogResult.OK)
+                Assert.Equal(If(ticked, CObj("2"), DBNull.Value), Sql(assigned))
+            Next
+            Act(Sub() f.FindForm().Close())
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("Verwaltung")>
     <InlineData("FTypenEdit")>
@@ -199,9 +215,9 @@ Public Class AdminTests
             Assert.Equal({62, 2, 12, 90}, {t.Chart.TotalHour, t.Chart.RowPageSize, t.Chart.HalfHourWidth, t.Chart.LeftWidth})
             Find(Of ComboBox)(tab, "cbAnH").Text = "14"
             Find(Of ComboBox)(tab, "cbAnMin").Text = "30"
-            Find(Of ComboBox)(tab, "cbAbH").Text = "10"
+            Find(Of ComboBox)(tab, "cbAbH").Text = "24"
             Act(Sub() Find(Of Button)(tab.FindForm(), "cmdSave").PerformClick(), DialogResult.OK)
-            Assert.Equal("0 2 2 12 90 14:30 10:00", Sql("select zoomlevel || ' ' || anzeigemonate || ' ' || zoomfaktorzimmer || ' ' || zoomfaktortage || ' ' || breitezimmerspalte || to_char(ankunftszeit, ' HH24:MI') || to_char(abreisezeit, ' HH24:MI') from t_tp_einstellungen"))
+            Assert.Equal("0 2 2 12 90 14:30 00:00", Sql("select zoomlevel || ' ' || anzeigemonate || ' ' || zoomfaktorzimmer || ' ' || zoomfaktortage || ' ' || breitezimmerspalte || to_char(ankunftszeit, ' HH24:MI') || to_char(abreisezeit, ' HH24:MI') from t_tp_einstellungen"))
             Act(Sub() tab.FindForm().Close())
         End Using
     End Sub
@@ -212,7 +228,7 @@ Public Class AdminTests
             Act(Sub() t.Main.cmdChange.PerformClick())
             Dim f = OpenVerwaltung(t)
             Act(Sub() f.UcEinstellungen1.NUpDownTage.Value = 2)
-            f.UcEinstellungen1.cbAnH.Text = "14"
+            f.UcEinstellungen1.cbAnH.Text = "24"
             Act(Sub() f.TabControl1.SelectedTab = f.tpSettings)
             Act(Sub() f.cmdSave.PerformClick(), DialogResult.OK)
             Act(Sub() f.Close())
@@ -225,7 +241,7 @@ Public Class AdminTests
             Act(Sub() t.Main.cmdChange.PerformClick())
             Assert.Equal(62, t.Chart.TotalHour)
             f = OpenVerwaltung(t)
-            Assert.Equal("14", f.UcEinstellungen1.cbAnH.Text)
+            Assert.Equal("24", f.UcEinstellungen1.cbAnH.Text)
             Act(Sub() f.Close())
         End Using
     End Sub

@@ -165,14 +165,14 @@ Public Class BookingTests
             Dim loaded = ""
             Dim msgs = Open(Of FTimeSpanAdd)(Sub() t.Main.cmsBearbeiten.PerformClick(),
                                              Sub(a)
-                                                 loaded = String.Join("|", a.Text, a.tbZeitspanne.Text, a.cbAnH.Text, a.tbNacht.Value, a.RadVP.Checked, a.tbBezahlt.Text,
+                                                 loaded = String.Join("|", a.Text, a.tbZeitspanne.Text, a.cbAnH.Text, a.tbNacht.Value, a.RadVP.Checked, a.tbBezahlt.Text, a.dtpBezahlt.Text,
                                                                       a.tbPreis.Text, a.dgLeistungen.Rows(0).Cells("colIsAssigned").Value, a.llMehrfachzuweisung.Enabled)
                                                  a.tbZeitspanne.Text = "Herr und Frau Lang"
                                                  a.tbErwachsene.Value = 2
                                                  a.cmdAdd.PerformClick()
                                              End Sub, DialogResult.OK)
             Assert.Equal({"Speichern erfolgreich"}, msgs)
-            Assert.Equal("Zeitspanne bearbeiten (Raum Zimmer 1)|Herr Lang|14|2|True|Kasse|90|True|False", loaded)
+            Assert.Equal("Zeitspanne bearbeiten (Raum Zimmer 1)|Herr Lang|14|2|True|Kasse|" & Today.ToShortDateString() & "|90|True|False", loaded)
             Assert.Equal({id, "Herr und Frau Lang", 2, "VP", "1;", 2, Today.AddDays(10).AddHours(14), Today.AddDays(12).AddHours(9)},
                          Saved("autoid, pointname, persanzahl, verpflegung, leistungen, dauertage, starttime, endtime").Rows(0).ItemArray)
             Assert.Equal(1L, TestHost.Scalar("select count(*) from t_pm_event where objectkey = " & id.ToString))

@@ -65,9 +65,10 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub DetailListsTheRoomsBookingsInsideTheRangeOrSaysThereAreNone()
+    Public Sub DetailListsTheRoomsBookingsInTheRangeOrSaysThereAreNone()
         g.AddBooking(r1, "Gast", Today.AddHours(15), Today.AddDays(2).AddHours(9))
-        g.AddBooking(r1, "Später", Today.AddDays(6), Today.AddDays(9))
+        g.AddBooking(r1, "Über das Ende", Today.AddDays(6), Today.AddDays(9))
+        g.AddBooking(r1, "Danach", Today.AddDays(8), Today.AddDays(9))
         Using t As New TestHost
             Dim rooms As String() = Nothing, enabled As Boolean
             Dim shown = Report(t, Sub(f)
@@ -86,7 +87,7 @@ Public Class ReportTests
             Assert.Equal({"Raum:", "R1"}, {Cell(1, 1).Value2, Cell(1, 2).Value2})
             Assert.Equal(Today.ToShortDateString() & "|" & Today.AddDays(2).ToShortDateString() & "|Gast|0664 1|gast@example.org|Hund|spät|3|2|1",
                          String.Join("|", Enumerable.Range(1, 10).Select(Function(c) Cell(3, c).Value2)))
-            Assert.Null(Cell(4, 1).Value2)
+            Assert.Equal({"Über das Ende", Nothing}, {Cell(4, 3).Value2, Cell(5, 1).Value2})
         End Using
     End Sub
 
