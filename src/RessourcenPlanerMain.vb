@@ -421,6 +421,7 @@ Public Class RessourcenPlanerMain
         If formAddZeil.ShowDialog() = DialogResult.OK Then
             ReloadGantt()
         End If
+        formAddZeil.Dispose()
     End Sub
 
     Private Sub del_Zeile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsdel_Zeile.Click
