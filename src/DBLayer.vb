@@ -121,12 +121,11 @@ Public Class DBLayer
     End Function
     Public Shared Function GetItemTypByAutoid(ds As TORTERIODataSource, Autoid As Integer) As String
         Try
-            Dim sql, typ As String
+            Dim sql As String
             sql = "select * from t_tp_items where Autoid  =" & Autoid & ""
             Dim dt = ds.RunQuery(sql)
             If dt.Rows.Count > 0 Then
-                typ = dt.Rows(0)("itemtyp")
-                Return typ
+                Return dt.Rows(0)("itemtyp")
             Else
                 Return Nothing
             End If
@@ -312,7 +311,7 @@ Public Class DBLayer
     End Function
 
     Public Shared Function GetRaumByID(ds as TORTERIODataSource, itemID as Integer) as DataRow
-        Dim sql As Object
+        Dim sql As String
         sql = "SELECT * FROM T_TP_ITEMS WHERE AutoID = @itemid"
 
         Dim dtRaum = ds.RunQuery(sql, ds.GetNewParameter("@itemid", itemID))
@@ -324,7 +323,7 @@ Public Class DBLayer
         Return  Nothing
     End Function
     Public Shared Sub AssignRoom(ds as TORTERIODataSource, itemID as Integer, raumID as string) 
-        Dim sql As Object
+        Dim sql As String
         ' RKV_ID links a planner room to a room in the building register. Assigning again
         ' overwrites the previous link.
         sql = "UPDATE T_TP_ITEMS set RKV_ID = @rkvid WHERE AutoID = @itemid"
@@ -334,7 +333,7 @@ Public Class DBLayer
     End Sub
 
     Public Shared Sub DeleteAssignedRoom(ds as TORTERIODataSource, itemID as Integer) 
-        Dim sql As Object
+        Dim sql As String
         ' Removes the link but keeps the planner room itself.
         sql = "UPDATE T_TP_ITEMS set RKV_ID = NULL WHERE AutoID = @itemid"
 

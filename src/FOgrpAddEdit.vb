@@ -107,7 +107,7 @@ Public Class FOgrpAddEdit
         Try
             ' Only a completely empty box is skipped.
             If tbOgrp.Text <> String.Empty Then
-                DBLayer.InsertOgrp(m_ds, tbOgrp.Text.ToString)
+                DBLayer.InsertOgrp(m_ds, tbOgrp.Text)
                 ' The reload also discards unsaved edits in the grid.
                 LoadDaten()
             End If

@@ -264,7 +264,7 @@ Public Class FTimeSpanAdd
                             sql &= "left join T_TP_ITEMS item on item.AutoID = pt.ItemRefID" & vbCrLf
                             ' Quotes are doubled so a name with an apostrophe stays inside the SQL
                             ' literal.
-                            sql &= " where lower(pointname)='" & tbZeitspanne.Text.ToString.ToLower.Replace("'", "''") & "'" & vbCrLf
+                            sql &= " where lower(pointname)='" & tbZeitspanne.Text.ToLower.Replace("'", "''") & "'" & vbCrLf
                             sql &=
                                 "and CONVERT(nvarchar,starttime,104) = convert(nvarchar,convert(datetime,'" &
                                 dtpAnreise.Value & "',103),104)" & vbCrLf
@@ -369,11 +369,11 @@ Public Class FTimeSpanAdd
             iup.AddDataParameter("sonstiges", tbSonstiges.Text)
             iup.AddDataParameter("email", tbEmail.Text)
             iup.AddDataParameter("telefon", tbTel.Text)
-            iup.AddDataParameter("preis", tbPreis.Text.ToString)
+            iup.AddDataParameter("preis", tbPreis.Text)
             ' Status 0 marks a payer as entered, and 3 marks a new booking without one. When
             ' editing without a payer, status is left unchanged.
             If tbBezahlt.Text <> String.Empty Then
-                iup.AddDataParameter("BezahltBei", tbBezahlt.Text.ToString)
+                iup.AddDataParameter("BezahltBei", tbBezahlt.Text)
                 iup.AddDataParameter("bezahltUm", dtpBezahlt.Value)
                 iup.AddDataParameter("status", 0)
             ElseIf m_Enum = EnumAddEdit.Neu Then
@@ -460,7 +460,7 @@ Public Class FTimeSpanAdd
         Try
             ' Moving the arrival keeps the night count. Example: arrival on the 10th with 3 nights
             ' sets departure to the 13th at the same time of day.
-            dtpAbreise.Value = CType(dtpAnreise.Value.AddDays(CDbl(tbNacht.Value)), Date)
+            dtpAbreise.Value = dtpAnreise.Value.AddDays(CDbl(tbNacht.Value))
         Catch ex As Exception
             LogHandler.ShowError(GetType(FTimeSpanAdd), "Fehler " & ex.Message, ex)
         End Try
@@ -489,7 +489,7 @@ Public Class FTimeSpanAdd
 
     Private Sub tbNacht_ValueChanged(sender As Object, e As EventArgs) Handles tbNacht.ValueChanged
         Try
-            dtpAbreise.Value = CType(dtpAnreise.Value.AddDays(CDbl(tbNacht.Value)), Date)
+            dtpAbreise.Value = dtpAnreise.Value.AddDays(CDbl(tbNacht.Value))
         Catch ex As Exception
             LogHandler.ShowError(GetType(FTimeSpanAdd), " " & ex.Message, ex)
         End Try

@@ -20,8 +20,8 @@ Public Class FZeileAdd
         Try
             ' Empty text shows a notice and inserts nothing; the designer caps input at 50
             ' characters.
-            If tbZeile.Text.ToString <> String.Empty Then
-                If DBLayer.InsertZeile(m_ds, m_OgrpID, tbZeile.Text.ToString) Then
+            If tbZeile.Text <> String.Empty Then
+                If DBLayer.InsertZeile(m_ds, m_OgrpID, tbZeile.Text) Then
                     'Raum Id holen
                     Dim arrIDS() As String = ObjectKeyProvider.GetRKVIds_FromCurrentSel_Arr("*")
                     ' With no room selected, the row is saved without a room.

@@ -176,7 +176,7 @@ Public Class FZeileEdit
         Try
             Dim Sql As String = "update t_tp_items set itemtyp=@itemtyp,preis=@preis,PNR=@pnr where autoid=@autoid"
             ' The price is sent as text with commas turned into dots, so "12,50" becomes "12.50".
-            m_ds.ExcecuteNonQuery(Sql, New System.Data.Common.DbParameter() {m_ds.GetNewParameter("@itemtyp", cmbZimmertyp.SelectedValue), m_ds.GetNewParameter("@preis", tbPreis.Text.ToString.Replace(",", ".")), m_ds.GetNewParameter("@pnr", m_PersPNR), m_ds.GetNewParameter("@autoid", cmbZeile.SelectedValue)})
+            m_ds.ExcecuteNonQuery(Sql, New System.Data.Common.DbParameter() {m_ds.GetNewParameter("@itemtyp", cmbZimmertyp.SelectedValue), m_ds.GetNewParameter("@preis", tbPreis.Text.Replace(",", ".")), m_ds.GetNewParameter("@pnr", m_PersPNR), m_ds.GetNewParameter("@autoid", cmbZeile.SelectedValue)})
 
             ' Only edited rows are written here. Adds and deletes are written at once by their own
             ' handlers, and the grid cannot add rows itself.

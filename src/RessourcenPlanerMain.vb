@@ -238,10 +238,6 @@ Public Class RessourcenPlanerMain
     ''' rejects duplicate keys.
     ''' </summary>
     Private Sub ReloadGantt()
-        Dim t As System.DateTime
-        'Alle Eigenschaften in Variablen gespeichert
-        t = Me.GanttPlanner1.SelectionStart
-
         'Datenbind
         ListAppointmentGroups.Clear()
         m_AppointmentGroupsAssigns.Clear()
@@ -632,8 +628,7 @@ Public Class RessourcenPlanerMain
 
     Private Sub cmdToday_Click(sender As Object, e As EventArgs) Handles cmdToday.Click
         ' Starts three days back, so today appears with the three days before it on its left.
-        Dim t As DateTime = Now.AddDays(-3)
-        GanttPlanner1.StartTime = t
+        GanttPlanner1.StartTime = Now.AddDays(-3)
         GanttPlanner1.HScrollValue = 0
     End Sub
 

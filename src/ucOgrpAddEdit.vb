@@ -105,7 +105,7 @@ Public Class ucOgrpAddEdit
         Try
             ' Only an empty name is rejected. Whitespace is accepted.
             If tbOgrp.Text <> String.Empty Then
-                DBLayer.InsertOgrp(m_ds, tbOgrp.Text.ToString)
+                DBLayer.InsertOgrp(m_ds, tbOgrp.Text)
                 LoadDaten()
             End If
         Catch ex As Exception

@@ -254,7 +254,7 @@ Public Class ucZeileEdit
         Try
             '=== Allgemeine Daten
             Dim sqltxt As String = ""
-            Dim preis As Decimal = Decimal.Parse(tbPreis.Text.ToString.Replace(",", "."), System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture)
+            Dim preis As Decimal = Decimal.Parse(tbPreis.Text.Replace(",", "."), System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture)
             sqltxt = "update t_tp_items Set itemname='" & tbNamen.Text.Replace("'", "''") & "', preis=" & preis.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & vbNewLine
             sqltxt &= "PNR ='" & Convert.ToString(m_PersPNR).Replace("'", "''") & "',rkv_id='" & Convert.ToString(tbRaumzuweisung.Tag).Replace("'", "''") & "'" & vbNewLine
             sqltxt &= ",itemtyp =" & cmbRaumtypen.SelectedValue & vbNewLine
