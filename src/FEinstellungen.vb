@@ -144,7 +144,7 @@ Public Class FEinstellungen
         RaiseEvent ev_AnzeigeProSeite(Me, Nothing)
     End Sub
 
-    Private Sub NuUpDoZoomfaktor_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUpDownZoomfaktorTage.ValueChanged
+    Private Sub NUpDownZoomfaktorTage_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUpDownZoomfaktorTage.ValueChanged
         pZoomfaktor = NUpDownZoomfaktorTage.Value
 
         RaiseEvent ev_ZoomFaktor(Me, Nothing)

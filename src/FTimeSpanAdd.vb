@@ -421,8 +421,8 @@ Public Class FTimeSpanAdd
                 newautoid = m_Appointment.AutoID
             End If
             ' Die PM-Events anlegen
-            Dim gerae As New TORTERIO.BLL.PM.Parameters.Appointment(newautoid)
-            PMClient.CreateEventAbortExsisting(m_ds, "RessourcenPlaner", "Appointment", newautoid, gerae,
+            Dim pmAppointment As New TORTERIO.BLL.PM.Parameters.Appointment(newautoid)
+            PMClient.CreateEventAbortExsisting(m_ds, "RessourcenPlaner", "Appointment", newautoid, pmAppointment,
                                                DRARALIOSecurityProvider.CurrentUser.ID)
 
         Catch ex As Exception

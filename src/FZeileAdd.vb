@@ -35,11 +35,11 @@ Public Class FZeileAdd
                                 Dim lastid As Integer = GetMaxAutoIDFromTable(m_ds, "t_tp_items", "autoid")
 
                                 'update for last inserted items
-                                Dim sq As String = "update t_tp_items set rkv_id ='" & Replace(arrIDS(0), "'", "''") & "' where autoid=" & lastid
+                                Dim sql As String = "update t_tp_items set rkv_id ='" & Replace(arrIDS(0), "'", "''") & "' where autoid=" & lastid
 
                                 ' Single quotes in the id are doubled, so an id like A'1 is
                                 ' written as A''1 inside the literal.
-                                m_ds.ExcecuteNonQuery(sq)
+                                m_ds.ExcecuteNonQuery(sql)
                         End Select
                     End If
 

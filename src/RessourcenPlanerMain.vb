@@ -56,7 +56,7 @@ Public Class RessourcenPlanerMain
 
     End Sub
 
-    Private Sub FLMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RessourcenPlanerMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
             LoadHeader()
@@ -68,7 +68,7 @@ Public Class RessourcenPlanerMain
             ' Attached only after the combo is bound and the first load is done. Binding the
             ' DataSource changes SelectedValue and would otherwise start extra reloads during
             ' Load.
-            AddHandler cmbOGrp.SelectedValueChanged, AddressOf cmbOGrp_SelectedIndexChanged
+            AddHandler cmbOGrp.SelectedValueChanged, AddressOf cmbOGrp_SelectedValueChanged
         Catch ex As Exception
             ShowError(GetType(RessourcenPlanerMain), "Fehler beim Laden " & ex.Message, ex)
         End Try
@@ -279,7 +279,7 @@ Public Class RessourcenPlanerMain
     End Sub
 
 
-    Private Sub cmbOGrp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbOGrp_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         ReloadGantt()
     End Sub
 

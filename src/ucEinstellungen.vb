@@ -136,7 +136,7 @@ Public Class ucEinstellungen
         RaiseEvent ev_AnzeigeProSeite(Me, Nothing)
     End Sub
 
-    Private Sub NuUpDoZoomfaktor_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUpDownZoomfaktorTage.ValueChanged
+    Private Sub NUpDownZoomfaktorTage_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUpDownZoomfaktorTage.ValueChanged
         pZoomfaktor = Convert.ToInt32(NUpDownZoomfaktorTage.Value)
         RaiseEvent ev_ZoomFaktor(Me, Nothing)
     End Sub

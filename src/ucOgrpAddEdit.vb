@@ -21,7 +21,7 @@ Public Class ucOgrpAddEdit
         Me.dgStammdaten.AutoGenerateColumns = False
     End Sub
 
-    Private Sub FOgrpAddEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub ucOgrpAddEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If Me.DesignMode = False Then
             Try
 

@@ -29,7 +29,7 @@ Public Class ucTypenEdit
         ' call Initialize before Load.
         dgTypen.AutoGenerateColumns = False
     End Sub
-    Private Sub fTypenEdit_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub ucTypenEdit_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         If Not Me.DesignMode Then
             Try
                 ' The columns are added first so their data property names already exist when the

@@ -40,7 +40,7 @@ Public Class ucZeileEdit
 
     End Sub
 
-    Private Sub fZeileEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub ucZeileEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If Not DesignMode Then
             Try
                 dgAusgabe.AutoGenerateColumns = False
@@ -400,14 +400,14 @@ Public Class ucZeileEdit
 
         Try
             If dgAusgabe.SelectedRows.Count = 1 Then
-                Dim row As Object = DirectCast(dgAusgabe.SelectedRows(0).DataBoundItem, DataRowView)("itemid")
+                Dim itemId As Object = DirectCast(dgAusgabe.SelectedRows(0).DataBoundItem, DataRowView)("itemid")
 
                 Dim frm As New TORTERIO.BLL.Documents.FDocAdd(m_ds, PlugInManager.Instance.SecurityProvider.CurrentUser, DocCatId, DocCatId & "," & DocWordId & ";", "")
                 If frm.ShowDialog() = DialogResult.OK Then
                     Dim doc = frm.Document
 
                     doc.KeyType = TORTERIO.BLL.Documents.DocumentHelper.DocumentKeyType.KeyText
-                    doc.Key = row
+                    doc.Key = itemId
                     doc.DataType = TORTERIO.BLL.Documents.DocumentHelper.DocumentDataType.RoomObject
                     TORTERIO.BLL.Documents.DocumentHelper.AddDocument(doc, m_ds, PlugInManager.Instance, PlugInManager.Instance.SecurityProvider.CurrentUser.ID)
                 End If
