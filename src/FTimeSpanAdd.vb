@@ -375,9 +375,9 @@ Public Class FTimeSpanAdd
             If tbBezahlt.Text <> String.Empty Then
                 iup.AddDataParameter("BezahltBei", tbBezahlt.Text)
                 iup.AddDataParameter("bezahltUm", dtpBezahlt.Value)
-                iup.AddDataParameter("status", 0)
+                iup.AddDataParameter("status", EnumStatus.Default_)
             ElseIf m_Enum = EnumAddEdit.Neu Then
-                iup.AddDataParameter("status", 3)
+                iup.AddDataParameter("status", EnumStatus.DefaultGelb)
             End If
             iup.AddDataParameter("chuid", DRARALIOSecurityProvider.CurrentUser.ID)
             iup.AddDataParameter("chdat", Now)

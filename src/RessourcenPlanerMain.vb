@@ -202,7 +202,7 @@ Public Class RessourcenPlanerMain
                     If chkFarben.Checked = True Then
                         a.Status = drP("status")
                     Else
-                        a.Status = 0
+                        a.Status = EnumStatus.Default_
                     End If
                     For Each item As AppointmentGroup In ListAppointmentGroups
                         ' A point is added only to the first row with a matching id.
